@@ -1,0 +1,67 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Comcutline As System.Windows.Forms.ComboBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Butew As System.Windows.Forms.Button
+    Friend WithEvents Butts As System.Windows.Forms.Button
+    Friend WithEvents bkButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents zjjtsm As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents DqButton As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents dqlt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dqct As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dqrt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dqlc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dqcc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dqrc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dqlb As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dqcb As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dqrb As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AxQRmaker1 As AxQRMAKERLib.AxQRmaker
+    Friend WithEvents zjjtsm1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents zjjtsm2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents zjjtsm3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Groymyj As System.Windows.Forms.GroupBox
+    Friend WithEvents Combt As System.Windows.Forms.ComboBox
+    Friend WithEvents Labtad1 As System.Windows.Forms.Label
+    Friend WithEvents Textbt1 As System.Windows.Forms.TextBox
+    Friend WithEvents Textbt As System.Windows.Forms.TextBox
+    Friend WithEvents Chebt As System.Windows.Forms.CheckBox
+    Friend WithEvents Bubtft As System.Windows.Forms.Button
+    Friend WithEvents Comyj As System.Windows.Forms.ComboBox
+    Friend WithEvents Labyjad1 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Textyj1 As System.Windows.Forms.TextBox
+    Friend WithEvents Textyj As System.Windows.Forms.TextBox
+    Friend WithEvents Cheyj As System.Windows.Forms.CheckBox
+    Friend WithEvents Combodq As System.Windows.Forms.ComboBox
+    Friend WithEvents ShapeContainer2 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape2 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape1 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents Labbtsl As System.Windows.Forms.Label
+    Friend WithEvents Labyjsl As System.Windows.Forms.Label
+    Friend WithEvents Labyjad As System.Windows.Forms.Label
+    Friend WithEvents Labbtad As System.Windows.Forms.Label
+    Friend WithEvents Labbtad1 As System.Windows.Forms.Label
+    Friend WithEvents Cheyjpag As System.Windows.Forms.CheckBox
+    Friend WithEvents Chebtpag As System.Windows.Forms.CheckBox
+    Friend WithEvents BarcodeControl1 As Cobainsoft.Windows.Forms.BarcodeControl
+    Friend WithEvents TabControl4 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage8 As System.Windows.Forms.TabPage
+    Friend WithEvents Grodatesp As System.Windows.Forms.GroupBox
+    Friend WithEvents Chejo As System.Windows.Forms.CheckBox
+    Friend WithEvents Comdasp As System.Windows.Forms.ComboBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents TabPage9 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage10 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage11 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents Cheastil As System.Windows.Forms.CheckBox
+    Friend WithEvents Combsetdat As System.Windows.Forms.ComboBox
+    Private WithEvents Label21 As System.Windows.Forms.Label
+    Private WithEvents chedq As System.Windows.Forms.CheckBox
+    Private WithEvents comType As System.Windows.Forms.ComboBox
+    Private WithEvents chexh As System.Windows.Forms.CheckBox
+    Private WithEvents Label22 As System.Windows.Forms.Label
+
+End Class

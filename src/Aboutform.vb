@@ -1,0 +1,6 @@
+Public Class Aboutform
+
+    Private Sub Aboutform_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Label2.Text = "版本 " & My.Application.Info.Version.ToString()
+    End Sub
+End Class

@@ -1,0 +1,67 @@
+Imports System.Reflection
+
+''' <summary>
+''' Starts Form1 the way My.MyApplication does (Show raises Load), reaches its controls and
+''' handlers by name, and answers the message boxes and dialogs it opens.
+''' </summary>
+Public Class Harness
+    Implements IDisposable
+
+    Const BF As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+    Public ReadOnly Form As Form
+    ''' <summary>Texts of the message boxes and titles of the dialogs that were closed.</summary>
+    Public ReadOnly Shown As New List(Of String)
+    ''' <summary>The button a message box is answered with (OK or Yes when True, else No/Cancel).</summary>
+    Public Answer As Boolean = True
+    Private WithEvents Closer As New Timer With {.Interval = 100}
+
+    Public Sub New()
+        Closer.Start()
+        Form = New WindowsApplication1.Form1()
+        Form.Show()
+        Application.DoEvents()
+    End Sub
+
+    Private Sub Closer_Tick(sender As Object, e As EventArgs) Handles Closer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f Is Form OrElse Not f.Modal Then Continue For
+            Dim text = f.GetType.GetField("msgbox_text", BF)
+            Shown.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+            f.DialogResult = If(text Is Nothing, DialogResult.Cancel, If(Answer, If(f.Controls.Cast(Of Control).Any(Function(c) c.Text.Contains("Yes") Or c.Text.Contains("是")), DialogResult.Yes, DialogResult.OK), DialogResult.No))
+        Next
+    End Sub
+
+    ''' <summary>A field, control or property of Form1 by name.</summary>
+    Default Public Property Item(name As String) As Object
+        Get
+            Dim fi = Form.GetType.GetField(name, BF)
+            If fi IsNot Nothing Then Return fi.GetValue(Form)
+            Return Form.GetType.GetProperty(name, BF).GetValue(Form)
+        End Get
+        Set(value As Object)
+            Dim fi = Form.GetType.GetField(name, BF)
+            If fi IsNot Nothing Then fi.SetValue(Form, value) Else Form.GetType.GetProperty(name, BF).SetValue(Form, value)
+        End Set
+    End Property
+
+    ''' <summary>Calls a method of Form1 by name.</summary>
+    Public Function CallForm(name As String, ParamArray args() As Object) As Object
+        Return Form.GetType.GetMethod(name, BF).Invoke(Form, args)
+    End Function
+
+    ''' <summary>Raises a mouse event (OnMouseDown, OnMouseMove, OnMouseUp) on a control.</summary>
+    Public Shared Sub Mouse(c As Control, what As String, button As MouseButtons, x As Integer, y As Integer)
+        GetType(Control).GetMethod(what, BF).Invoke(c, New Object() {New MouseEventArgs(button, 1, x, y, 0)})
+    End Sub
+
+    ''' <summary>The small workbook kept with the tests.</summary>
+    Public Shared Function Workbook() As String
+        Return IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Harness).Assembly.Location), "data", "people.xlsx")
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Closer.Stop()
+        Item("acpmb").Controls.Clear()
+        Form.Dispose()
+    End Sub
+End Class

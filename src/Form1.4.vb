@@ -523,8 +523,8 @@ Partial Public Class Form1
                 pc.Tag = "C"
                 ' Image.FromFile throws if the file is missing, and it keeps the file open for as
                 ' long as the image exists.
-                pc.Image = Image.FromFile(Application.StartupPath & "\tp.jpg")
-                pc.AccessibleDescription = Application.StartupPath & "\tp.jpg"
+                pc.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "tp.jpg"))
+                pc.AccessibleDescription = IO.Path.Combine(Application.StartupPath, "tp.jpg")
                 pc.SizeMode = PictureBoxSizeMode.StretchImage
                 AddHandler pc.MouseDown, AddressOf downbut
                 AddHandler pc.MouseMove, AddressOf movebut
@@ -541,7 +541,7 @@ Partial Public Class Form1
                 pc.Top = Rec.Top
                 pc.Size = Rec.Size
                 pc.Tag = "D001"
-                pc.Image = Image.FromFile(Application.StartupPath & "\ph.jpg")
+                pc.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "ph.jpg"))
                 pc.SizeMode = PictureBoxSizeMode.StretchImage
                 AddHandler pc.MouseDown, AddressOf downbut
                 AddHandler pc.MouseMove, AddressOf movebut
@@ -551,7 +551,7 @@ Partial Public Class Form1
             If dxlx = 5 Then
                 Dim pc As PictureBox = New PictureBox
                 Me.Panemb.Controls.Add(pc)
-                pc.Image = Image.FromFile(Application.StartupPath & "\tscode.jpg")
+                pc.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "tscode.jpg"))
                 pc.BorderStyle = BorderStyle.FixedSingle
                 pc.ContextMenuStrip = ConMen
                 pc.AccessibleName = "-1"
@@ -568,7 +568,7 @@ Partial Public Class Form1
             If dxlx = 6 Then
                 Dim pc As PictureBox = New PictureBox
                 Me.Panemb.Controls.Add(pc)
-                pc.Image = Image.FromFile(Application.StartupPath & "\ercode.jpg")
+                pc.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "ercode.jpg"))
                 pc.SizeMode = PictureBoxSizeMode.StretchImage
                 pc.ContextMenuStrip = ConMen
                 pc.Left = Rec.Left

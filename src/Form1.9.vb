@@ -1,0 +1,20 @@
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    '读回上次选择的工作簿和工作表
+    Private Sub readsz()
+        If My.Settings.fbt <> "" AndAlso IO.File.Exists(My.Settings.fbt) Then
+            fbt = My.Settings.fbt
+            ybt = My.Settings.ybt
+            strConn = excelconn(fbt)
+        End If
+    End Sub
+
+    '原程序没有留下这个过程做什么
+    Private Sub ieuruew1()
+    End Sub
+
+    '原程序没有留下这个过程做什么
+    Private Sub duejjue()
+    End Sub
+End Class

@@ -24,7 +24,7 @@ Public Class Harness
 
     Private Sub Closer_Tick(sender As Object, e As EventArgs) Handles Closer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f Is Form OrElse Not f.Modal Then Continue For
+            If f Is Form Then Continue For
             Dim text = f.GetType.GetField("msgbox_text", BF)
             Shown.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
             f.DialogResult = If(text Is Nothing, DialogResult.Cancel, If(Answer, If(f.Controls.Cast(Of Control).Any(Function(c) c.Text.Contains("Yes") Or c.Text.Contains("是")), DialogResult.Yes, DialogResult.OK), DialogResult.No))
@@ -52,6 +52,46 @@ Public Class Harness
     ''' <summary>Raises a mouse event (OnMouseDown, OnMouseMove, OnMouseUp) on a control.</summary>
     Public Shared Sub Mouse(c As Control, what As String, button As MouseButtons, x As Integer, y As Integer)
         GetType(Control).GetMethod(what, BF).Invoke(c, New Object() {New MouseEventArgs(button, 1, x, y, 0)})
+    End Sub
+
+    ''' <summary>A field of Module2 (the workbook, the sheet and the shown table).</summary>
+    Public Shared Property Module2(name As String) As Object
+        Get
+            Return GetType(WindowsApplication1.Form1).Assembly.GetType("WindowsApplication1.Module2").GetField(name).GetValue(Nothing)
+        End Get
+        Set(value As Object)
+            GetType(WindowsApplication1.Form1).Assembly.GetType("WindowsApplication1.Module2").GetField(name).SetValue(Nothing, value)
+        End Set
+    End Property
+
+    ''' <summary>Opens the test workbook's sheet 人员 the way Formexcel and TButopen do.</summary>
+    Public Sub OpenData()
+        Module2("fbt") = Workbook() : Module2("ybt") = "人员" : Module2("strConn") = "test"
+        Item("TButopen").PerformClick()
+    End Sub
+
+    ''' <summary>Applies the paper (Bupaok) and the page layout (Butymset) as set on the design tab.</summary>
+    Public Sub SetPage()
+        Item("Bupaok").PerformClick()
+        Item("Butymset").PerformClick()
+    End Sub
+
+    ''' <summary>Drags out a new object with the given button on the design panel and selects it.</summary>
+    Public Function AddObject(button As String, x As Integer, y As Integer, w As Integer, h As Integer) As Control
+        Dim panel As Control = Item("Panemb")
+        Item(button).PerformClick()
+        Mouse(panel, "OnMouseDown", MouseButtons.Left, x, y)
+        Mouse(panel, "OnMouseMove", MouseButtons.Left, x + w, y + h)
+        Mouse(panel, "OnMouseUp", MouseButtons.Left, x + w, y + h)
+        Dim c As Control = panel.Controls(panel.Controls.Count - 1)
+        Mouse(c, "OnMouseDown", MouseButtons.Left, c.Width - 2, c.Height - 2)
+        Return c
+    End Function
+
+    ''' <summary>Picks column n of the right-click menu for the selected object.</summary>
+    Public Sub Bind(n As Integer)
+        Dim menu As ContextMenuStrip = Item("ConMen")
+        GetType(ToolStrip).GetMethod("OnItemClicked", BF).Invoke(menu, New Object() {New ToolStripItemClickedEventArgs(menu.Items(n - 1))})
     End Sub
 
     ''' <summary>The small workbook kept with the tests.</summary>

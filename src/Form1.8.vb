@@ -476,13 +476,13 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' Printing all rows sets the range from row 2 to Rows - 2; with 12 grid rows that is 2 to 10.
+    ''' Printing all rows sets the range from row 2 to the last row, Rows - 1; with 12 grid rows that is 2 to 11.
     ''' getdycol runs whether checked or not.
     ''' </summary>
     Private Sub Cheprall_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cheprall.CheckedChanged
         If Cheprall.Checked Then
             frtex.Text = 2
-            lrtex.Text = Grid1.Rows - 2
+            lrtex.Text = Grid1.Rows - 1
         End If
 
         getdycol()

@@ -341,8 +341,8 @@ Partial Public Class Form1
         scot = Convert.ToInt32(NUscot.Value)
         Dim hjg, sjg As Int32
         ' hjg and sjg are Int32, so the scaled gaps are rounded to whole numbers.
-        hjg = Convert.ToSingle(NUhjg.Value) * cm
-        sjg = Convert.ToSingle(NUsjg.Value) * cm
+        hjg = Convert.ToSingle(NUhjg.Value) / cm
+        sjg = Convert.ToSingle(NUsjg.Value) / cm
         Dim clcol As Color
         clcol = Label17.ForeColor
         Dim ssr As String = Label17.Text

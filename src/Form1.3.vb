@@ -341,8 +341,8 @@ Partial Public Class Form1
         Try
             Dim zf As String
             zf = Application.StartupPath()
-            If zf.Last <> "\" Then
-                zf = zf & "\"
+            If zf.Last <> IO.Path.DirectorySeparatorChar Then
+                zf = zf & IO.Path.DirectorySeparatorChar
             End If
             zf = zf & "xkdyhelp.chm"
             System.Diagnostics.Process.Start(zf)

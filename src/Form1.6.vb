@@ -260,8 +260,8 @@ Partial Public Class Form1
     Private Sub Buyzbm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buyzbm.Click
         Dim path As String
         path = Application.StartupPath
-        If path.Last <> "\" Then
-            path = path + "\"
+        If path.Last <> IO.Path.DirectorySeparatorChar Then
+            path = path + IO.Path.DirectorySeparatorChar
         End If
         Process.Start(path + "xkdyhelp.chm")
 

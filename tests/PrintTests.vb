@@ -1,0 +1,64 @@
+Imports System.Drawing.Printing
+
+Public Class PrintTests
+    Const Out As String = "/var/spool/cups-pdf/out"
+
+    ''' <summary>A card of a fixed text, a fill text of 姓名 and a barcode of 编号, 2 x 2 a page, rows 2 to 6.</summary>
+    Private Shared Sub DesignCards(h As Harness)
+        h.OpenData()
+        h("NUhcot").Value = 2 : h("NUscot").Value = 2
+        h.SetPage()
+        h.AddObject("Butgt", 10, 10, 150, 30)
+        h.AddObject("Butbt", 10, 50, 150, 30)
+        h.Bind(2)
+        h.AddObject("Butts", 10, 90, 200, 60)
+        h.Bind(1)
+        h("comType").SelectedIndex = 1
+        h("frtex").Text = "2" : h("lrtex").Text = "6"
+    End Sub
+
+    Private Shared Function Pdfs() As String()
+        Return If(IO.Directory.Exists(Out), IO.Directory.GetFiles(Out, "*.pdf"), New String() {})
+    End Function
+
+    <Fact>
+    Public Sub PreviewLaysOutOneCardARowAndPrintsNothing()
+        Using h As New Harness()
+            DesignCards(h)
+            Dim before = Pdfs()
+            h("TButbrowe").PerformClick()
+            Dim doc As PrintDocument = h("pDocument")
+            Dim preview As New PreviewPrintController()
+            doc.PrintController = preview
+            doc.Print()
+            Assert.Equal(2, preview.GetPreviewPageInfo().Length)
+            Threading.Thread.Sleep(3000)
+            Assert.Equal(before, Pdfs())
+            Assert.Empty(h.Shown.Where(Function(s) s.Contains("本页打印结束")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PrintingWritesEachRowsCardToThePrinter()
+        Using h As New Harness()
+            DesignCards(h)
+            Dim before = Pdfs()
+            h.CallForm("printzs", "p")
+            Assert.Contains("本页打印结束", h.Shown)
+            Dim pdf As String = Nothing
+            For i = 1 To 60
+                pdf = Pdfs().Except(before).FirstOrDefault()
+                If pdf IsNot Nothing Then Exit For
+                Threading.Thread.Sleep(500)
+            Next
+            Assert.NotNull(pdf)
+            Threading.Thread.Sleep(1000)
+            Dim text = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+            Dim names = {"张三", "李四", "王五", "赵六", "孙七"}
+            Dim at = names.Select(Function(n) text.IndexOf(n)).ToArray()
+            Assert.All(at, Sub(p) Assert.True(p >= 0))
+            Assert.DoesNotContain("周八", text)
+            Assert.Equal(2, text.Split(ChrW(12)).Count(Function(p) p.Trim() <> ""))
+        End Using
+    End Sub
+End Class

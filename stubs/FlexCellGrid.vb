@@ -272,7 +272,14 @@ Namespace FlexCell
                     Using sf As New StringFormat(StringFormatFlags.NoWrap)
                         sf.Alignment = CType(align \ 3, StringAlignment)
                         sf.LineAlignment = CType(align Mod 3, StringAlignment)
+                        ' Mono draws printer text 100/72 too far and too big: scale it back, unclipped.
+                        Dim st = e.Graphics.Save()
+                        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not CType(sender, PrintDocument).PrintController.IsPreview Then
+                            e.Graphics.ScaleTransform(0.72F, 0.72F)
+                            sf.FormatFlags = sf.FormatFlags Or StringFormatFlags.NoClip
+                        End If
                         e.Graphics.DrawString(GetText(r, c), Font, Brushes.Black, rect, sf)
+                        e.Graphics.Restore(st)
                     End Using
                     x += w
                 Next

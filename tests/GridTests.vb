@@ -40,4 +40,17 @@ Public Class GridTests
             Assert.Equal("", g.Cell(9, 2).Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub PrintOnTheDataTabPrintsTheTable()
+        Using h As New Harness()
+            h.OpenData()
+            h("TabControl1").SelectedIndex = 1
+            Dim before = Harness.Pdfs()
+            h("PrMenuItem").PerformClick()
+            Dim text = Harness.PrintedText(before)
+            Assert.Contains("钱一", text)
+            Assert.True(text.IndexOf("张三") < text.IndexOf("钱一"))
+        End Using
+    End Sub
 End Class

@@ -94,6 +94,26 @@ Public Class Harness
         GetType(ToolStrip).GetMethod("OnItemClicked", BF).Invoke(menu, New Object() {New ToolStripItemClickedEventArgs(menu.Items(n - 1))})
     End Sub
 
+    ''' <summary>The PDFs the stand-in printer has written so far.</summary>
+    Public Shared Function Pdfs() As String()
+        Const Out As String = "/var/spool/cups-pdf/out"
+        Return If(IO.Directory.Exists(Out), IO.Directory.GetFiles(Out, "*.pdf"), New String() {})
+    End Function
+
+    ''' <summary>Waits for the stand-in printer's next PDF and returns its text, pages split by form feeds.</summary>
+    Public Shared Function PrintedText(before As String()) As String
+        Dim pdf As String = Nothing
+        For i = 1 To 60
+            pdf = Pdfs().Except(before).FirstOrDefault()
+            If pdf IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Assert.NotNull(pdf)
+        Threading.Thread.Sleep(1000)
+        Dim info As New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Return Process.Start(info).StandardOutput.ReadToEnd()
+    End Function
+
     ''' <summary>The small workbook kept with the tests.</summary>
     Public Shared Function Workbook() As String
         Return IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Harness).Assembly.Location), "data", "people.xlsx")

@@ -1,8 +1,6 @@
 Imports System.Drawing.Printing
 
 Public Class PrintTests
-    Const Out As String = "/var/spool/cups-pdf/out"
-
     ''' <summary>A card of a fixed text, a fill text of 姓名 and a barcode of 编号, 2 x 2 a page, rows 2 to 6.</summary>
     Private Shared Sub DesignCards(h As Harness)
         h.OpenData()
@@ -17,15 +15,11 @@ Public Class PrintTests
         h("frtex").Text = "2" : h("lrtex").Text = "6"
     End Sub
 
-    Private Shared Function Pdfs() As String()
-        Return If(IO.Directory.Exists(Out), IO.Directory.GetFiles(Out, "*.pdf"), New String() {})
-    End Function
-
     <Fact>
     Public Sub PreviewLaysOutOneCardARowAndPrintsNothing()
         Using h As New Harness()
             DesignCards(h)
-            Dim before = Pdfs()
+            Dim before = Harness.Pdfs()
             h("TButbrowe").PerformClick()
             Dim doc As PrintDocument = h("pDocument")
             Dim preview As New PreviewPrintController()
@@ -33,7 +27,7 @@ Public Class PrintTests
             doc.Print()
             Assert.Equal(2, preview.GetPreviewPageInfo().Length)
             Threading.Thread.Sleep(3000)
-            Assert.Equal(before, Pdfs())
+            Assert.Equal(before, Harness.Pdfs())
             Assert.Empty(h.Shown.Where(Function(s) s.Contains("本页打印结束")))
         End Using
     End Sub
@@ -42,18 +36,10 @@ Public Class PrintTests
     Public Sub PrintingWritesEachRowsCardToThePrinter()
         Using h As New Harness()
             DesignCards(h)
-            Dim before = Pdfs()
+            Dim before = Harness.Pdfs()
             h.CallForm("printzs", "p")
             Assert.Contains("本页打印结束", h.Shown)
-            Dim pdf As String = Nothing
-            For i = 1 To 60
-                pdf = Pdfs().Except(before).FirstOrDefault()
-                If pdf IsNot Nothing Then Exit For
-                Threading.Thread.Sleep(500)
-            Next
-            Assert.NotNull(pdf)
-            Threading.Thread.Sleep(1000)
-            Dim text = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+            Dim text = Harness.PrintedText(before)
             Dim names = {"张三", "李四", "王五", "赵六", "孙七"}
             Dim at = names.Select(Function(n) text.IndexOf(n)).ToArray()
             Assert.All(at, Sub(p) Assert.True(p >= 0))

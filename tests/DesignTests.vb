@@ -123,4 +123,20 @@ Public Class DesignTests
             Assert.Equal(txt.Size, copy.Size)
         End Using
     End Sub
+    <Fact>
+    Public Sub LandscapeTurnsThePanelAndACustomSizeSetsThePaper()
+        Using h As New Harness()
+            h("Radhx").Checked = True
+            h("Bupaok").PerformClick()
+            Dim panel As Control = h("Panemb")
+            Assert.True(panel.Width > panel.Height)
+            Assert.True(h("ps").Landscape)
+            h("Chezdypa").Checked = True
+            h("Texw").Text = "100" : h("Texh").Text = "150"
+            h("Radzx").Checked = True
+            h("Bupaok").PerformClick()
+            Assert.Equal(New Size(400, 600), panel.Size)
+            Assert.Equal(394, h("ps").PaperSize.Width)
+        End Using
+    End Sub
 End Class

@@ -13,6 +13,10 @@ Public Class PrintTests
         h.Bind(1)
         h("comType").SelectedIndex = 1
         h("frtex").Text = "2" : h("lrtex").Text = "6"
+        h("TabControl3").SelectedIndex = 1
+        h("Chebt").Checked = True : h("Chebtpag").Checked = True
+        h("Textbt").Text = "No."
+        h("Combt").SelectedIndex = 1
     End Sub
 
     <Fact>
@@ -20,6 +24,7 @@ Public Class PrintTests
         Using h As New Harness()
             DesignCards(h)
             Dim before = Harness.Pdfs()
+            Assert.Equal("No.1001", h("Labbtsl").Text)
             h("TButbrowe").PerformClick()
             Dim doc As PrintDocument = h("pDocument")
             Dim preview As New PreviewPrintController()
@@ -44,6 +49,8 @@ Public Class PrintTests
             Dim at = names.Select(Function(n) text.IndexOf(n)).ToArray()
             Assert.All(at, Sub(p) Assert.True(p >= 0))
             Assert.DoesNotContain("周八", text)
+            Assert.Contains("No.1001 第1页/共2页", text)
+            Assert.Contains("No.1005 第2页/共2页", text)
             Assert.Equal(2, text.Split(ChrW(12)).Count(Function(p) p.Trim() <> ""))
         End Using
     End Sub

@@ -176,14 +176,6 @@ Partial Public Class Form1
         Return pc
     End Function
 
-    Private Sub SaveItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveItem.Click
-        savemb("s")
-    End Sub
-
-    Private Sub savlcItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles savlcItem.Click
-        savemb("o")
-    End Sub
-
     Private Sub TBuopmb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBuopmb.Click, OpmbMenu.Click
         Dim ofd As New OpenFileDialog
         ofd.Filter = "模板文件 (*.xml)|*.xml|所有文件 (*.*)|*.*"

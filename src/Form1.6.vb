@@ -349,12 +349,12 @@ Partial Public Class Form1
 
 
 
-    Private Sub TButlsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TButlsave.Click
+    Private Sub TButlsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TButlsave.Click, savlcItem.Click
         savemb("o")
 
     End Sub
 
-    Private Sub TButsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TButsave.Click
+    Private Sub TButsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TButsave.Click, SaveItem.Click
         savemb("s")
     End Sub
 

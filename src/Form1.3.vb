@@ -345,7 +345,7 @@ Partial Public Class Form1
                 zf = zf & IO.Path.DirectorySeparatorChar
             End If
             zf = zf & "xkdyhelp.chm"
-            System.Diagnostics.Process.Start(zf)
+            Openfile(zf)
 
         Catch ex As Exception
         End Try

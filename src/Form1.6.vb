@@ -263,7 +263,7 @@ Partial Public Class Form1
         If path.Last <> IO.Path.DirectorySeparatorChar Then
             path = path + IO.Path.DirectorySeparatorChar
         End If
-        Process.Start(path + "xkdyhelp.chm")
+        Openfile(path + "xkdyhelp.chm")
 
     End Sub
     Private Sub Butrec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butrec.Click

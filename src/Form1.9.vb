@@ -17,4 +17,13 @@ Partial Public Class Form1
     '原程序没有留下这个过程做什么
     Private Sub duejjue()
     End Sub
+
+    'Mono 在 Linux 上的 Process.Start(文件) 不交给桌面的打开程序，由 xdg-open 打开
+    Private Sub Openfile(ByVal file As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & file & """")
+        Else
+            Process.Start(file)
+        End If
+    End Sub
 End Class

@@ -34,7 +34,13 @@ Partial Public Class Form1
 
         pDocument = New PrintDocument
         pDocument.PrinterSettings = ps.PrinterSettings
-        pDocument.DefaultPageSettings = ps
+        ' Mono 的预览和 PageBounds 只用纸张的宽高，不看 Landscape：横向时交给文档宽高对调的纵向纸
+        ps1 = ps.Clone()
+        If ps.Landscape And Not Type.GetType("Mono.Runtime") Is Nothing Then
+            ps1.Landscape = False
+            ps1.PaperSize = New PaperSize(ps.PaperSize.PaperName, ps.PaperSize.Height, ps.PaperSize.Width)
+        End If
+        pDocument.DefaultPageSettings = ps1
         AddHandler pDocument.PrintPage, AddressOf pd_PrintPage
         AddHandler pDocument.BeginPrint, AddressOf pd_BeginPrint
         AddHandler pDocument.EndPrint, AddressOf pd_endPrint
@@ -138,7 +144,7 @@ Partial Public Class Form1
         Next
     End Sub
 
-    '按格式串画文本：下划线(1) 背景(2) 对齐(3)
+    '按格式串画文本：下划线(1) 背景(2) 对齐(3)，或工具栏的左中右
     Private Sub drawtex(ByVal g As Graphics, ByVal c As Control, ByVal s As String, ByVal fk As Boolean)
         Dim gs() As String = splitgs(c.AccessibleDescription)
         Dim ft As Font = c.Font
@@ -149,6 +155,8 @@ Partial Public Class Form1
             bb.Dispose()
         End If
         Dim f As New StringFormat
+        '工具栏的 左 中 右 存 ""、"C"、"R"
+        If c.AccessibleDescription = "C" Or c.AccessibleDescription = "R" Then gs(3) = InStr("CR", c.AccessibleDescription)
         setdq(f, Val(gs(3)))
         Dim br As New SolidBrush(c.ForeColor)
         drawstr(g, s & "", ft, br, zcrec1, f)

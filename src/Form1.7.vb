@@ -113,6 +113,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TButprint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TButprint.Click
+        printzs("p")
 
 
     End Sub

@@ -18,7 +18,7 @@ Partial Public Class Form1
             If sfd.ShowDialog <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             fn = sfd.FileName
         End If
-        ' 页面设置：纸张、方向、边距、每页卡数与间隔、卡片尺寸、背景、标题和页脚
+        ' 页面设置：纸张、方向、边距、每页卡数与间隔、卡片尺寸、背景、标题和页脚、打印选项
         Dim mb As XElement = <mb>
                                  <page paper=<%= Compaper.SelectedIndex %> zdy=<%= Chezdypa.Checked %> w=<%= Texw.Text %> h=<%= Texh.Text %>
                                      hx=<%= Radhx.Checked %> ml=<%= NUpleft.Value %> mr=<%= NUpright.Value %> mt=<%= NUptop.Value %> mbt=<%= NUpbutm.Value %>
@@ -29,6 +29,9 @@ Partial Public Class Form1
                                      yj=<%= Cheyj.Checked %> yj0=<%= Textyj.Text %> yjc=<%= Comyj.SelectedIndex %> yj1=<%= Textyj1.Text %>
                                      dq=<%= Combodq.SelectedIndex %> btpag=<%= Chebtpag.Checked %> yjpag=<%= Cheyjpag.Checked %>
                                      font=<%= ybtfont.Name %> size=<%= ybtfont.Size %> style=<%= CInt(ybtfont.Style) %> color=<%= btr.Color.ToArgb %>/>
+                                 <print yb=<%= Cheyb.Checked %> tcfk=<%= Chetcfk.Checked %> gdfk=<%= Chegdfk.Checked %> ctline=<%= Chectline.Checked %>
+                                     cutline=<%= Comcutline.SelectedIndex %> lcolor=<%= Butcol.BackColor.ToArgb %> lw=<%= CulineNupd.Value %>
+                                     jo=<%= Chejo.Checked %> dasp=<%= Comdasp.SelectedIndex %>/>
                              </mb>
         ' 每个对象：类型标记、文本、位置、大小、字体、颜色、格式/图片路径/照片目录/条码设置
         For Each c As Control In acpmb.Controls
@@ -93,6 +96,15 @@ Partial Public Class Form1
         Chebtpag.Checked = CBool(t.@btpag) : Cheyjpag.Checked = CBool(t.@yjpag)
         ybtfont = New Font(t.@font, CSng(Val(t.@size)), CType(Val(t.@style), FontStyle))
         btr.Color = Color.FromArgb(Val(t.@color))
+        ' 打印选项：打印背景、文本边框、裁切线、日期格式
+        For Each o As XElement In mb.<print>
+            Cheyb.Checked = CBool(o.@yb) : Chetcfk.Checked = CBool(o.@tcfk) : Chegdfk.Checked = CBool(o.@gdfk)
+            Chectline.Checked = CBool(o.@ctline)
+            If Val(o.@cutline) < Comcutline.Items.Count Then Comcutline.SelectedIndex = Val(o.@cutline)
+            Butcol.BackColor = Color.FromArgb(Val(o.@lcolor)) : CulineNupd.Value = Val(o.@lw)
+            Chejo.Checked = CBool(o.@jo)
+            If Val(o.@dasp) < Comdasp.Items.Count Then Comdasp.SelectedIndex = Val(o.@dasp)
+        Next
         ' 背景
         If p.@bj <> "" Then
             If File.Exists(p.@bj) Then

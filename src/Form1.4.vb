@@ -346,6 +346,7 @@ Partial Public Class Form1
         Dim clcol As Color
         clcol = Label17.ForeColor
         Dim ssr As String = Label17.Text
+        Dim ym As Boolean = ymfs
         If ymfs = False Then
             ' Card size in hundredths of an inch is the printable width, less the gaps between
             ' cards, split evenly. For example, (827 - 39 - 39 - 0) / 2 = 374.5 for two cards
@@ -391,6 +392,7 @@ Partial Public Class Form1
         tooltf(True)
         Me.Label17.ForeColor = clcol
         Me.Label17.Text = ssr
+        ymfs = ym
     End Sub
 
 

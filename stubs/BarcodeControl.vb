@@ -1,6 +1,6 @@
 ' Stand-in for the Cobainsoft barcode control (Cobainsoft.Windows.Forms.BarcodeControl), which
-' can't be had here. The bars are drawn by ZXing.Net; a type ZXing can't draw, or data the type
-' refuses, gives the blank output (InvalidDataAction.BlankOutput).
+' can't be had here. The bars are drawn by ZXing.Net, Standard 2 of 5 by the stand-in itself; a
+' type neither draws, or data the type refuses, gives the blank output (InvalidDataAction.BlankOutput).
 Imports System.Drawing.Imaging
 Imports System.IO
 Imports ZXing
@@ -171,6 +171,7 @@ Namespace Cobainsoft.Windows.Forms
         ' The bars of Data with their quiet zones, one column per module, or Nothing when ZXing can't draw them.
         Private Function Encode() As Common.BitMatrix
             Dim fmt As BarcodeFormat
+            If BarcodeType = BarcodeType.Standard2of5 Then Return Standard2of5(Data)
             If Data = "" OrElse Not Formats.TryGetValue(BarcodeType, fmt) Then Return Nothing
             Dim text As String = Data
             If BarcodeType = BarcodeType.Code39_43 Then text &= Mod43(text)
@@ -179,6 +180,20 @@ Namespace Cobainsoft.Windows.Forms
             Catch ex As Exception
                 Return Nothing
             End Try
+        End Function
+
+        ' Standard 2 of 5, which ZXing has no writer for: digits only, five bars a digit, two of them
+        ' wide (3 modules), narrow spaces, start bars WWN and stop bars WNW, 10 modules quiet zone.
+        Private Shared Function Standard2of5(ByVal text As String) As Common.BitMatrix
+            If text = "" OrElse Not text.All(Function(c) c >= "0"c AndAlso c <= "9"c) Then Return Nothing
+            Dim digits() As String = {"NNWWN", "WNNNW", "NWNNW", "WWNNN", "NNWNW", "WNWNN", "NWWNN", "NNNWW", "WNNWN", "NWNWN"}
+            Dim x As Integer = 10
+            Dim bars As New Common.BitMatrix(20 + (text.Length * 5 + 6) * 2 + (text.Length * 2 + 4) * 2, 1)
+            For Each b As Char In "WWN" & String.Concat(text.Select(Function(c) digits(AscW(c) - 48))) & "WNW"
+                bars.setRegion(x, 0, If(b = "W"c, 3, 1), 1)
+                x += If(b = "W"c, 4, 2)
+            Next
+            Return bars
         End Function
 
         ' The Code 39 mod 43 check character.

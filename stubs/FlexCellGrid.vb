@@ -94,10 +94,15 @@ Namespace FlexCell
         Friend Function GetText(ByVal row As Integer, ByVal col As Integer) As String
             If row < 0 OrElse col < 0 OrElse row >= Rows OrElse col >= Cols Then Return ""
             If row = 0 Then Return If(col = 0, "", ColumnLetters(col))
-            If col = 0 Then Return If(DisplayRowNumber, CStr(row), "")
+            If col = 0 Then Return "" ' the row-number column holds no cell text
             Dim v As Object = table.Rows(row - 1)(col - 1)
             If IsDBNull(v) Then Return NullText
             Return CStr(v)
+        End Function
+
+        ' What a cell shows: its text, or in column 0 the row number.
+        Private Function Shown(ByVal row As Integer, ByVal col As Integer) As String
+            Return If(col = 0 AndAlso row > 0 AndAlso DisplayRowNumber, CStr(row), GetText(row, col))
         End Function
 
         Friend Sub SetText(ByVal row As Integer, ByVal col As Integer, ByVal value As String)
@@ -199,7 +204,7 @@ Namespace FlexCell
                 sf.LineAlignment = CType(align Mod 3, StringAlignment)
                 sf.Trimming = StringTrimming.EllipsisCharacter
                 rect.Inflate(-2, 0)
-                g.DrawString(GetText(r, c), Font, b, rect, sf)
+                g.DrawString(Shown(r, c), Font, b, rect, sf)
             End Using
         End Sub
 
@@ -278,7 +283,7 @@ Namespace FlexCell
                             e.Graphics.ScaleTransform(0.72F, 0.72F)
                             sf.FormatFlags = sf.FormatFlags Or StringFormatFlags.NoClip
                         End If
-                        e.Graphics.DrawString(GetText(r, c), Font, Brushes.Black, rect, sf)
+                        e.Graphics.DrawString(Shown(r, c), Font, Brushes.Black, rect, sf)
                         e.Graphics.Restore(st)
                     End Using
                     x += w

@@ -331,7 +331,7 @@ Partial Public Class Form1
         Grid1.Selection.PasteData()
     End Sub
     Private Sub TositeMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TositeMenu.Click
-        System.Diagnostics.Process.Start("http://www.cardmaker-site.example")
+        Openfile("http://www.cardmaker-site.example")
     End Sub
     Private Sub ZcMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZcMenu.Click
         ZhuceForm1.ShowDialog()

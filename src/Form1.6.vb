@@ -365,6 +365,8 @@ Partial Public Class Form1
             If MsgBox("如模板未保存，请保存后再关闭，是否关闭？", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 End
             End If
+        Else
+            End
         End If
 
     End Sub

@@ -18,7 +18,7 @@ Partial Public Class Form1
     Private Sub duejjue()
     End Sub
 
-    'Mono 在 Linux 上的 Process.Start(文件) 不交给桌面的打开程序，由 xdg-open 打开
+    'Mono 在 Linux 上的 Process.Start(文件或网址) 不交给桌面的打开程序，由 xdg-open 打开
     Private Sub Openfile(ByVal file As String)
         If Environment.OSVersion.Platform = PlatformID.Unix Then
             Process.Start("xdg-open", """" & file & """")

@@ -22,36 +22,16 @@ Partial Class ZhuceForm1
     '不要使用代码编辑器修改它。
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.Label1 = New System.Windows.Forms.Label
-        Me.TextBox1 = New System.Windows.Forms.TextBox
         Me.Label2 = New System.Windows.Forms.Label
         Me.TextBox2 = New System.Windows.Forms.TextBox
         Me.Button1 = New System.Windows.Forms.Button
         Me.Button2 = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
-        'Label1
-        '
-        Me.Label1.AutoSize = True
-        Me.Label1.Location = New System.Drawing.Point(20, 24)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(53, 12)
-        Me.Label1.TabIndex = 0
-        Me.Label1.Text = "机器码："
-        '
-        'TextBox1
-        '
-        Me.TextBox1.Location = New System.Drawing.Point(85, 20)
-        Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.ReadOnly = True
-        Me.TextBox1.Size = New System.Drawing.Size(220, 21)
-        Me.TextBox1.TabIndex = 1
-        Me.TextBox1.TabStop = False
-        '
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(20, 60)
+        Me.Label2.Location = New System.Drawing.Point(20, 24)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(53, 12)
         Me.Label2.TabIndex = 2
@@ -59,14 +39,14 @@ Partial Class ZhuceForm1
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(85, 56)
+        Me.TextBox2.Location = New System.Drawing.Point(85, 20)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.Size = New System.Drawing.Size(220, 21)
         Me.TextBox2.TabIndex = 3
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(130, 98)
+        Me.Button1.Location = New System.Drawing.Point(130, 62)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(80, 25)
         Me.Button1.TabIndex = 4
@@ -75,7 +55,7 @@ Partial Class ZhuceForm1
         '
         'Button2
         '
-        Me.Button2.Location = New System.Drawing.Point(225, 98)
+        Me.Button2.Location = New System.Drawing.Point(225, 62)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(80, 25)
         Me.Button2.TabIndex = 5
@@ -88,13 +68,11 @@ Partial Class ZhuceForm1
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.Button2
-        Me.ClientSize = New System.Drawing.Size(330, 140)
+        Me.ClientSize = New System.Drawing.Size(330, 104)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.TextBox2)
         Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.TextBox1)
-        Me.Controls.Add(Me.Label1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
@@ -106,8 +84,6 @@ Partial Class ZhuceForm1
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
     Friend WithEvents Button1 As System.Windows.Forms.Button

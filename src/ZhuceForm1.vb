@@ -2,7 +2,6 @@
 Public Class ZhuceForm1
 
     Private Sub ZhuceForm1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        TextBox1.Text = Environment.MachineName
         TextBox2.Text = ""
     End Sub
 

@@ -1,5 +1,5 @@
 #!/bin/sh
-# Printer stand-in for the card program (issue 3): CUPS with Debian's cups-pdf
+# Printer stand-in for the card program: CUPS with Debian's cups-pdf
 # as the printer. Starts cupsd if it is not running, installs the queue
 # "CardPDF" from stubs/printer/cardpdf.ppd (paper list A4, A5, B5, Letter, A3;
 # A4 first and default), makes it the default printer and points cups-pdf at a

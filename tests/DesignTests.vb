@@ -1,8 +1,24 @@
+Imports System.Reflection
 Imports ZXing
 
 Public Class DesignTests
+    Const BF As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+
     Private Shared Function Decode(img As Image) As String
         Return New BarcodeReader().Decode(New Bitmap(img))?.Text
+    End Function
+
+    ''' <summary>The bars along a barcode picture's middle row: N narrow, W wide.</summary>
+    Private Shared Function Bars(img As Image) As String
+        Dim b As New Bitmap(img), runs As New List(Of Integer), run = 0
+        For x = 0 To b.Width - 1
+            If b.GetPixel(x, b.Height \ 2).GetBrightness() < 0.5 Then
+                run += 1
+            ElseIf run > 0 Then
+                runs.Add(run) : run = 0
+            End If
+        Next
+        Return String.Concat(runs.Select(Function(r) If(r > 2 * runs.Min(), "W", "N")))
     End Function
 
     <Fact>
@@ -13,6 +29,10 @@ Public Class DesignTests
             Dim ps = h("ps")
             Assert.Equal(CInt((ps.PaperSize.Width - ps.Margins.Left - ps.Margins.Right) / 2), h("Panemb").Width)
             Assert.True(h("Grogj").Enabled)
+            Dim width = Val(h("Texcaw").Text)
+            h("NUhjg").Value = 10
+            h("Butymset").PerformClick()
+            Assert.True(Val(h("Texcaw").Text) < width)
             h("Texcaw").Text = "5"
             h("Butymset").PerformClick()
             Assert.Equal({"证书尺寸太大或太少"}, h.Shown.ToArray())
@@ -52,6 +72,42 @@ Public Class DesignTests
     End Sub
 
     <Fact>
+    Public Sub TypedLeftMovesTheObjectAndTheToolbarShowsItsBoxes()
+        Using h As New Harness()
+            h.SetPage()
+            Dim txt = h.AddObject("Butgt", 10, 10, 100, 30)
+            Dim left As ToolStripTextBox = h("Texleft")
+            Assert.Equal("2", left.Text)
+            left.Text = "20"
+            left.GetType.GetMethod("OnLeave", BF).Invoke(left, {EventArgs.Empty})
+            Assert.Equal(80, txt.Left)
+            Assert.Equal(left.Size, left.Bounds.Size)
+            Dim strip As ToolStrip = h("ToolStrip1")
+            Assert.All(strip.Items.Cast(Of ToolStripItem), Sub(i) Assert.Equal(ToolStripItemPlacement.Main, i.Placement))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PictureIsChosenAndTheBackgroundSetAndCleared()
+        Dim file = IO.Path.Combine(Application.StartupPath, "tscode.jpg")
+        Using h As New Harness()
+            h.SetPage()
+            Dim pic = h.AddObject("Butgp", 10, 10, 50, 50)
+            h.FileToOpen = file
+            h("Butp").PerformClick()
+            Assert.Equal(file, pic.AccessibleDescription)
+            Dim panel As Panel = h("Panemb")
+            h.FileToOpen = file
+            h("Butrec").PerformClick()
+            Assert.NotNull(panel.BackgroundImage)
+            Assert.Equal("清除", h("Butrec").Text)
+            h("Butrec").PerformClick()
+            Assert.Null(panel.BackgroundImage)
+            Assert.Equal("背景", h("Butrec").Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TextFormatIsKeptInTheFormatString()
         Using h As New Harness()
             h.SetPage()
@@ -73,8 +129,14 @@ Public Class DesignTests
             h.SetPage()
             Dim bar As PictureBox = h.AddObject("Butts", 10, 10, 200, 80)
             h.Bind(1)
-            h("comType").SelectedIndex = 1
-            Assert.Equal("1,2,1,1, ", bar.AccessibleDescription)
+            ' The default Standard 2 of 5, which ZXing can't read: start, 1 0 0 1, stop
+            Assert.Equal("WWN" & "WNNNW" & "NNWWN" & "NNWWN" & "WNNNW" & "WNW", Bars(bar.Image))
+            Dim type As ComboBox = h("comType")
+            type.SelectedIndex = 1
+            ' A key pressed in the type box, then another text position, keeps the type
+            GetType(Control).GetMethod("WndProc", BF).Invoke(type, {Message.Create(type.Handle, &H102, New IntPtr(13), IntPtr.Zero)})
+            h("comDataShow").SelectedIndex = 1
+            Assert.Equal("1,1,1,1, ", bar.AccessibleDescription)
             Assert.Equal("1001", Decode(bar.Image))
             Dim qr As PictureBox = h.AddObject("Butew", 10, 100, 100, 100)
             h.Bind(2)

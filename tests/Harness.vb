@@ -13,6 +13,10 @@ Public Class Harness
     Public ReadOnly Shown As New List(Of String)
     ''' <summary>The button a message box is answered with (OK or Yes when True, else No/Cancel).</summary>
     Public Answer As Boolean = True
+    ''' <summary>A file the next file dialog opens: typed into its name box, then Open. Else it is cancelled.</summary>
+    Public FileToOpen As String
+    ''' <summary>The dialogs that were closed.</summary>
+    Public ReadOnly Dialogs As New List(Of Form)
     Private WithEvents Closer As New Timer With {.Interval = 100}
 
     Public Sub New()
@@ -24,8 +28,17 @@ Public Class Harness
 
     Private Sub Closer_Tick(sender As Object, e As EventArgs) Handles Closer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f Is Form Then Continue For
+            If f Is Form Or Not f.Visible Then Continue For
             Dim text = f.GetType.GetField("msgbox_text", BF)
+            Dim boxes = f.Controls.OfType(Of ComboBox).Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+            If FileToOpen IsNot Nothing And text Is Nothing And boxes.Any() Then
+                ' Answered on the next tick: Open while Mono's dialog still reads its folder hangs it
+                If Not Dialogs.Contains(f) Then Dialogs.Add(f) : Continue For
+                boxes.First().Text = FileToOpen : FileToOpen = Nothing
+                f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                Continue For
+            End If
+            Dialogs.Add(f)
             Shown.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
             f.DialogResult = If(text Is Nothing, DialogResult.Cancel, If(Answer, If(f.Controls.Cast(Of Control).Any(Function(c) c.Text.Contains("Yes") Or c.Text.Contains("是")), DialogResult.Yes, DialogResult.OK), DialogResult.No))
         Next

@@ -78,28 +78,46 @@ Public Class OtherTests
     End Sub
 
     <Fact>
-    Public Sub HelpOpensTheHelpFileFromTheProgramFolder()
-        ' A stand-in for the desktop's opener records the file it is handed.
+    Public Sub AboutShowsTheNameAndVersion()
+        Using h As New Harness()
+            h.CallForm("ATMenu_Click", Nothing, EventArgs.Empty)
+            Dim texts = h.Dialogs.Single().Controls.Cast(Of Control).Select(Function(c) c.Text)
+            ' My.Application.Info describes the program started, here the test runner
+            Dim entry = Reflection.Assembly.GetEntryAssembly()
+            Assert.Contains(entry.GetCustomAttribute(Of AssemblyProductAttribute)().Product, texts)
+            Assert.Contains("版本 " & entry.GetName().Version.ToString(), texts)
+        End Using
+    End Sub
+
+    ''' <summary>Runs a menu handler with a stand-in for the desktop's opener that records what it is handed.</summary>
+    Private Shared Function Opened(handler As String) As String
         Dim dir = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "opener")).FullName
-        Dim opener = IO.Path.Combine(dir, "xdg-open"), opened = IO.Path.Combine(dir, "opened")
-        IO.File.WriteAllText(opener, "#!/bin/sh" & vbLf & "echo ""$1"" > " & opened & ".new && mv " & opened & ".new " & opened & vbLf)
-        IO.File.Delete(opened)
+        Dim opener = IO.Path.Combine(dir, "xdg-open"), record = IO.Path.Combine(dir, "opened")
+        IO.File.WriteAllText(opener, "#!/bin/sh" & vbLf & "echo ""$1"" > " & record & ".new && mv " & record & ".new " & record & vbLf)
+        IO.File.Delete(record)
         Diagnostics.Process.Start("chmod", "+x " & opener).WaitForExit()
         Dim path = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", dir & ":" & path)
         Try
             Using h As New Harness()
-                h.CallForm("HelpMenu_Click", Nothing, EventArgs.Empty)
+                h.CallForm(handler, Nothing, EventArgs.Empty)
                 Dim waited = 0
-                While Not IO.File.Exists(opened) And waited < 100
+                While Not IO.File.Exists(record) And waited < 100
                     Threading.Thread.Sleep(100) : waited += 1
                 End While
-                Dim file = IO.File.ReadAllText(opened).Trim()
-                Assert.Equal(IO.Path.Combine(Application.StartupPath, "xkdyhelp.chm"), file)
-                Assert.True(IO.File.Exists(file))
+                Assert.True(h.Form.Visible)
+                Return IO.File.ReadAllText(record).Trim()
             End Using
         Finally
             Environment.SetEnvironmentVariable("PATH", path)
         End Try
+    End Function
+
+    <Fact>
+    Public Sub HelpAndTheSiteGoToTheDesktopOpener()
+        Dim file = Opened("HelpMenu_Click")
+        Assert.Equal(IO.Path.Combine(Application.StartupPath, "xkdyhelp.chm"), file)
+        Assert.True(IO.File.Exists(file))
+        Assert.Equal("http://www.cardmaker-site.example", Opened("TositeMenu_Click"))
     End Sub
 End Class

@@ -21,13 +21,17 @@ Public Class TemplateTests
             h.Bind(1)
             h.AddObject("Butew", 180, 10, 60, 60)
             h.Bind(1)
+            h("Chectline").Checked = True : h("Comcutline").SelectedIndex = 2 : h("Cheyb").Checked = True
             Dim panel As Control = h("Panemb")
             Dim before = Describe(panel), size = panel.Size
             h("mbpath") = file
             h("TButsave").PerformClick()
             h("TButnew").PerformClick()
             Assert.Equal(1, panel.Controls.Count)
+            h("Chectline").Checked = False : h("Cheyb").Checked = False
             h.CallForm("opmb", file)
+            Assert.True(h("Chectline").Checked And h("Cheyb").Checked)
+            Assert.Equal(2, h("Comcutline").SelectedIndex)
             Assert.Equal(before, Describe(panel))
             Assert.Equal(size, panel.Size)
             Assert.Equal(3D, h("NUhcot").Value)

@@ -187,9 +187,10 @@ Namespace Cobainsoft.Windows.Forms
         Private Shared Function Standard2of5(ByVal text As String) As Common.BitMatrix
             If text = "" OrElse Not text.All(Function(c) c >= "0"c AndAlso c <= "9"c) Then Return Nothing
             Dim digits() As String = {"NNWWN", "WNNNW", "NWNNW", "WWNNN", "NNWNW", "WNWNN", "NWWNN", "NNNWW", "WNNWN", "NWNWN"}
+            Dim pattern As String = "WWN" & String.Concat(text.Select(Function(c) digits(AscW(c) - 48))) & "WNW"
             Dim x As Integer = 10
-            Dim bars As New Common.BitMatrix(20 + (text.Length * 5 + 6) * 2 + (text.Length * 2 + 4) * 2, 1)
-            For Each b As Char In "WWN" & String.Concat(text.Select(Function(c) digits(AscW(c) - 48))) & "WNW"
+            Dim bars As New Common.BitMatrix(20 + pattern.Sum(Function(b) If(b = "W"c, 4, 2)), 1)
+            For Each b As Char In pattern
                 bars.setRegion(x, 0, If(b = "W"c, 3, 1), 1)
                 x += If(b = "W"c, 4, 2)
             Next

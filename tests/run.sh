@@ -9,7 +9,8 @@ dotnet build tests/Tests.vbproj -c Release -nologo -v q
 out=tests/bin/Release/net48
 cp -n "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net472/* $out/
 log=$(mktemp)
-MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" \
+# A home of its own: Mono's file dialog starts in the last folder it kept there, which may be gone.
+HOME=$(mktemp -d) MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" \
     mono $out/xunit.console.exe $out/Tests.dll -parallel none -noshadow -noappdomain | tee "$log" || true
 awk '/Total:/ { gsub(",", ""); t = $3; e = $5; f = $7; s = $9 }
      END { if (t == "") { print "0 passed, 1 failed"; exit 1 }

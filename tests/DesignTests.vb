@@ -1,8 +1,6 @@
-Imports System.Reflection
 Imports ZXing
 
 Public Class DesignTests
-    Const BF As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
 
     Private Shared Function Decode(img As Image) As String
         Return New BarcodeReader().Decode(New Bitmap(img))?.Text
@@ -79,7 +77,7 @@ Public Class DesignTests
             Dim left As ToolStripTextBox = h("Texleft")
             Assert.Equal("2", left.Text)
             left.Text = "20"
-            left.GetType.GetMethod("OnLeave", BF).Invoke(left, {EventArgs.Empty})
+            left.GetType.GetMethod("OnLeave", Harness.BF).Invoke(left, {EventArgs.Empty})
             Assert.Equal(80, txt.Left)
             Assert.Equal(left.Size, left.Bounds.Size)
             Dim strip As ToolStrip = h("ToolStrip1")
@@ -134,7 +132,7 @@ Public Class DesignTests
             Dim type As ComboBox = h("comType")
             type.SelectedIndex = 1
             ' A key pressed in the type box, then another text position, keeps the type
-            GetType(Control).GetMethod("WndProc", BF).Invoke(type, {Message.Create(type.Handle, &H102, New IntPtr(13), IntPtr.Zero)})
+            GetType(Control).GetMethod("WndProc", Harness.BF).Invoke(type, {Message.Create(type.Handle, &H102, New IntPtr(13), IntPtr.Zero)})
             h("comDataShow").SelectedIndex = 1
             Assert.Equal("1,1,1,1, ", bar.AccessibleDescription)
             Assert.Equal("1001", Decode(bar.Image))

@@ -7,7 +7,7 @@ Imports System.Reflection
 Public Class Harness
     Implements IDisposable
 
-    Const BF As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+    Public Const BF As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
     Public ReadOnly Form As Form
     ''' <summary>Texts of the message boxes and titles of the dialogs that were closed.</summary>
     Public ReadOnly Shown As New List(Of String)

@@ -61,11 +61,11 @@ Partial Public Class Form1
         h3 = picTemph.Width / 3
         h1 = picTemph.Width / 5
         yy1 = 0
-        yy2 = w3
-        yy4 = w3 * 2
+        yy2 = h3
+        yy4 = h3 * 2
         yy5 = picTemph.Width
-        yy3 = w1
-        yy6 = w1 * 4
+        yy3 = h1
+        yy6 = h1 * 4
         '=====================================
         Dim yyb, xxb As Single
 
@@ -96,6 +96,7 @@ Partial Public Class Form1
             End If
 
         Next
+        If Not teigw Is Nothing Then teigw.Dispose()
         teigw = newbmw
         Me.picRulerW.Image = teigw
 
@@ -125,8 +126,10 @@ Partial Public Class Form1
             End If
 
         Next
+        If Not teigh Is Nothing Then teigh.Dispose()
         teigh = newbmh
         Me.picRulerH.Image = teigh
+        gw.Dispose() : gh.Dispose() : PEN.Dispose() : font.Dispose() : Brush.Dispose()
 
     End Sub
 
@@ -199,8 +202,8 @@ Partial Public Class Form1
             Dim paperset As PageSettings, ps3 As PaperSize
             ps3 = New PaperSize
             paperset = New PageSettings
-            ' Any exception while reading the printer's paper sizes is swallowed, and the fields
-            ' are not made read-only.
+            ' An exception while reading the printer's paper sizes is shown, and the fields are
+            ' not made read-only.
             For Each ps3 In ps.PrinterSettings.PaperSizes
                 Compaper.Items.Add(ps3.PaperName)
                 If ps3.Kind = System.Drawing.Printing.PaperKind.A4 Then
@@ -215,7 +218,7 @@ Partial Public Class Form1
             Texh.ReadOnly = True
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
 
@@ -228,13 +231,13 @@ Partial Public Class Form1
         Dim ps3, ps9 As PageSettings, dr As DialogResult
         Dim cm, sjmm As Single
         cm = 0.254
-        sjmm = 2.564
-        ps9 = PrintDocument1.DefaultPageSettings
+        sjmm = 2.54
+        ps9 = PrintDocument1.DefaultPageSettings.Clone()
         ps3 = New PageSettings
 
         ' While newpsetpa is False, the current margins are multiplied by sjmm before the dialog
-        ' shows them.
-        If newpsetpa = False Then
+        ' shows them. Mono's dialog shows hundredths of an inch in millimetres itself.
+        If newpsetpa = False And Type.GetType("Mono.Runtime") Is Nothing Then
             Dim dsf As PageSettings = PrintDocument1.DefaultPageSettings
 
             dsf.Margins.Top = dsf.Margins.Top * sjmm
@@ -251,6 +254,7 @@ Partial Public Class Form1
             ps = PageSetupDialog1.PageSettings
         Else
             ' On Cancel, the settings taken before the dialog are used again.
+            PrintDocument1.DefaultPageSettings = ps9
             ps = ps9
         End If
         s = New Size(ps.PaperSize.Width, ps.PaperSize.Height)

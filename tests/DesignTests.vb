@@ -197,6 +197,11 @@ Public Class DesignTests
             h("Bupaok").PerformClick()
             Assert.Equal(New Size(400, 600), panel.Size)
             Assert.Equal(394, h("ps").PaperSize.Width)
+            ' The page setup cancelled twice keeps the margins
+            h("Butsetpa").PerformClick()
+            Dim margin = h("NUpleft").Value
+            h("Butsetpa").PerformClick()
+            Assert.Equal(margin, h("NUpleft").Value)
         End Using
     End Sub
 End Class

@@ -113,7 +113,7 @@ Partial Public Class Form1
                 ' "T" means underline, field 2 "T" sets bkButton, and field 3 is an alignment
                 ' index.
                 Dim psz() As String = splitgs(ACrol.AccessibleDescription)
-                If psz.GetLength(0) > 1 Then
+                If psz.GetLength(0) > 0 Then
                     diszjj1(psz(0))
                 End If
 
@@ -202,7 +202,7 @@ Partial Public Class Form1
                         ind = 0
                     End If
 
-                    If ind > 0 And ind < Comcol.Items.Count - 1 Then
+                    If ind >= 0 And ind < Comcol.Items.Count - 1 Then
                         Combsetdat.SelectedIndex = ind
                     End If
                 End If
@@ -295,8 +295,9 @@ Partial Public Class Form1
         ElseIf my <= 0 Then
             Exit Sub
         End If
-        ' A position is applied only when it is less than the card size in millimetres (pw, ph).
-        If mx < pw And my < ph Then
+        ' A position is applied only to a selected object, and only when it is less than the card
+        ' size in millimetres (pw, ph).
+        If mx < pw And my < ph And Not ACrol Is Nothing Then
 
             ACrol.Left = mmtoxsX(mx)
             ACrol.Top = mmtoxsY(my)
@@ -387,8 +388,9 @@ Partial Public Class Form1
         ElseIf sx <= 0 Then
             Exit Sub
         End If
-        ' A size is applied only when it is positive and smaller than the card in millimetres.
-        If sx < pw And sy < ph Then
+        ' A size is applied only to a selected object, and only when it is positive and smaller
+        ' than the card in millimetres.
+        If sx < pw And sy < ph And Not ACrol Is Nothing Then
 
             ACrol.Width = mmtoxsX(sx)
             ACrol.Height = mmtoxsY(sy)
@@ -555,7 +557,7 @@ Partial Public Class Form1
             ' opexce becomes True only after every step above has finished without an exception.
             opexce = True
         Catch ex As Exception
-
+            MsgBox(ex.Message)
 
         End Try
 

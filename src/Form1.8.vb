@@ -39,6 +39,7 @@ Partial Public Class Form1
                 barcodeCtl.CopyRight = drightstr
 
                 barcodeCtl.MakeImage(MyImageCodecInfo(1), time, dquaqity, True, False, Nothing, m)
+                m.Position = 0
 
                 ' An image loaded with Image.FromStream needs its stream kept open for as long as
                 ' the image is used, so m is not disposed here.
@@ -102,7 +103,9 @@ Partial Public Class Form1
                     ' Combsetdat is offset by one from the grid column: column 1 selects item 0,
                     ' and column 0 clears the selection.
                     Combsetdat.SelectedIndex = Val(dxcol) - 1
+                    Dim old As Image = Acrols.Image
                     Acrols.Image = (getsm(ACrol.AccessibleDescription, Grid1.Cell(r, Val(dxcol)).Text))
+                    If Not old Is Nothing Then old.Dispose()
                 End If
 
             End If

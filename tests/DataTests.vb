@@ -2,6 +2,13 @@ Public Class DataTests
     <Fact>
     Public Sub OpenShowsTheSheetWithCaptionsInRowOneAndFillsTheColumnLists()
         Using h As New Harness()
+            Dim bad = IO.Path.GetTempFileName()
+            IO.File.WriteAllText(bad, "not a workbook")
+            Harness.Module2("opexce") = False
+            Harness.Module2("fbt") = bad : Harness.Module2("ybt") = "人员" : Harness.Module2("strConn") = "test"
+            h("TButopen").PerformClick()
+            Assert.Single(h.Shown)
+            Assert.False(Harness.Module2("opexce"))
             h.OpenData()
             Dim g = h("Grid1")
             Assert.Equal(11, g.Rows)

@@ -73,8 +73,11 @@ Public Class DesignTests
     Public Sub TypedLeftMovesTheObjectAndTheToolbarShowsItsBoxes()
         Using h As New Harness()
             h.SetPage()
-            Dim txt = h.AddObject("Butgt", 10, 10, 100, 30)
             Dim left As ToolStripTextBox = h("Texleft")
+            ' Typed before any object is chosen, nothing moves
+            left.Text = "20" : h("Textop").Text = "20"
+            left.GetType.GetMethod("OnLeave", Harness.BF).Invoke(left, {EventArgs.Empty})
+            Dim txt = h.AddObject("Butgt", 10, 10, 100, 30)
             Assert.Equal("2", left.Text)
             left.Text = "20"
             left.GetType.GetMethod("OnLeave", Harness.BF).Invoke(left, {EventArgs.Empty})
@@ -139,6 +142,11 @@ Public Class DesignTests
             Dim qr As PictureBox = h.AddObject("Butew", 10, 100, 100, 100)
             h.Bind(2)
             Assert.Equal("张三", Decode(qr.Image))
+            ' Selecting a barcode again shows its column, the first one too
+            h.AddObject("Butts", 120, 100, 150, 60)
+            h.Bind(2)
+            Harness.Mouse(bar, "OnMouseDown", MouseButtons.Left, bar.Width - 2, bar.Height - 2)
+            Assert.Equal(0, h("Combsetdat").SelectedIndex)
         End Using
     End Sub
 

@@ -53,7 +53,7 @@ Partial Public Class Form1
             duejjue()
             addbt()
         Catch error_ As System.Exception
-
+            MsgBox(error_.Message)
         End Try
     End Sub
     Private Sub savedate()
@@ -229,7 +229,7 @@ Partial Public Class Form1
             Else
                 wss = extable.Columns(Comxm1.SelectedIndex).ColumnName
             End If
-            Dim sxstring As String = wss & Comgx1.Text & "'" & Comvu1.Text & "'"
+            Dim sxstring As String = wss & Comgx1.Text & "'" & Replace(Comvu1.Text, "'", "''") & "'"
             Dim bk As String = ""
             Dim ybt As String = ""
             bk = fbt
@@ -246,6 +246,7 @@ Partial Public Class Form1
             Grid1.SetDataBinding(sxadd)
             Grosx.Text = "筛选结果 共[" & sxadd.Rows.Count - 1 & "] 人"
         Catch er As System.Exception
+            MsgBox(er.Message)
         End Try
     End Sub
     Private Sub Butall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butall.Click
@@ -374,7 +375,7 @@ Partial Public Class Form1
             mdbname = mdbname & "\"
         End If
         mdbname = mdbname & "bmzxdb.MDB"
-        dailog.ShowDialog()
+        If dailog.ShowDialog() <> DialogResult.OK Then Exit Sub
         If dailog.SelectedPath <> "" Then
             mdbnamelast = dailog.SelectedPath
             If mdbnamelast.Last <> "\" Then
@@ -397,6 +398,7 @@ Partial Public Class Form1
             oConnupdata.Close()
             oCmdupdata.Dispose()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
             If Not oConnupdata Is Nothing Then
                 If oConnupdata.State = ConnectionState.Open Then

@@ -1226,7 +1226,7 @@ Partial Public Class Form1
         '
         resources.ApplyResources(Me.LineShape2, "LineShape2")
         Me.LineShape2.Cursor = System.Windows.Forms.Cursors.Default
-        Me.LineShape2.Name = "LineShape1"
+        Me.LineShape2.Name = "LineShape2"
         '
         'LineShape1
         '
@@ -1582,6 +1582,7 @@ Partial Public Class Form1
         '
         'Comgx1
         '
+        Me.Comgx1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Comgx1.FormattingEnabled = True
         resources.ApplyResources(Me.Comgx1, "Comgx1")
         Me.Comgx1.Name = "Comgx1"

@@ -51,6 +51,7 @@ Partial Public Class Form1
         For i As Integer = pemb.Controls.Count - 1 To 0 Step -1
             If Not TypeOf pemb.Controls(i) Is ShapeContainer Then pemb.Controls.RemoveAt(i)
         Next
+        If Not pemb.BackgroundImage Is Nothing Then pemb.BackgroundImage.Dispose()
         pemb.BackgroundImage = Nothing
         bjimgpt = "" : Chemb2.Checked = False : Butrec.Text = "背景"
         ACrol = Nothing : Rec1.Visible = False

@@ -32,7 +32,9 @@ Partial Public Class Form1
             If whodx(ACrol.Tag) = "C" Then
                 If TypeOf ACrol Is PictureBox Then
                     cimage = CType(ACrol, PictureBox)
+                    Dim old As Image = cimage.Image
                     cimage.Image = Image.FromFile(Labph.Text)
+                    If Not old Is Nothing Then old.Dispose()
                     cimage.SizeMode = PictureBoxSizeMode.StretchImage
                     ACrol.AccessibleDescription = Labph.Text
                 End If
@@ -278,6 +280,7 @@ Partial Public Class Form1
         End If
         If Not pemb.BackgroundImage Is Nothing Then
             Butrec.Text = "背景"
+            pemb.BackgroundImage.Dispose()
             pemb.BackgroundImage = Nothing
             Chemb2.Checked = False
             bjimgpt = ""

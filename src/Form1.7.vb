@@ -243,8 +243,8 @@ Partial Public Class Form1
 
     Private Sub Butcol_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butcol.Click
         Dim nwz As New ColorDialog
-        nwz.ShowDialog()
-        Butcol.BackColor = nwz.Color : nwz.Dispose()
+        If nwz.ShowDialog() = DialogResult.OK Then Butcol.BackColor = nwz.Color
+        nwz.Dispose()
 
     End Sub
 

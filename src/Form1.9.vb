@@ -10,11 +10,11 @@ Partial Public Class Form1
         End If
     End Sub
 
-    '原程序没有留下这个过程做什么
+    'Load 时调用，没有要做的事
     Private Sub ieuruew1()
     End Sub
 
-    '原程序没有留下这个过程做什么
+    'Load 时调用，没有要做的事
     Private Sub duejjue()
     End Sub
 

@@ -52,55 +52,45 @@ Partial Public Class Form1
             Combodq.SelectedIndex = 4
             duejjue()
             addbt()
-        Catch error_ As System.Exception
-            MsgBox(error_.Message)
+        Catch ex As System.Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub savedate()
         Dim fieldname As String = ""
         Dim labtext As String = ""
-        Dim labType As String = ""
-        Dim flex As FlexCell.Grid
-        flex = Grid1
         Dim valuesValid As Boolean = True
         Dim i As Integer
-        For i = 2 To flex.Rows - 1
+        For i = 2 To Grid1.Rows - 1
             If coltype(i - 1) = "String" Then
-                labtext = labtext & "'" & Replace(flex.Cell(i, 2).Text, "'", "''") & "',"
+                labtext = labtext & "'" & Replace(Grid1.Cell(i, 2).Text, "'", "''") & "',"
 
             ElseIf coltype(i - 1) = "DateTime" Then
-                If Not IsDateLiteral(flex.Cell(i, 2).Text) Then
+                If Not IsDateLiteral(Grid1.Cell(i, 2).Text) Then
                     valuesValid = False
                 End If
-                labtext = labtext & "#" & flex.Cell(i, 2).Text & "#,"
+                labtext = labtext & "#" & Grid1.Cell(i, 2).Text & "#,"
             ElseIf coltype(i - 1) = "Double" Then
-                If Not IsNumberLiteral(flex.Cell(i, 2).Text) Then
+                If Not IsNumberLiteral(Grid1.Cell(i, 2).Text) Then
                     valuesValid = False
                 End If
-                labtext = labtext & flex.Cell(i, 2).Text & ","
+                labtext = labtext & Grid1.Cell(i, 2).Text & ","
             End If
-            If flex.Cell(i, 2).Text = "" Then
-                MsgBox(flex.Cell(i, 1).Text & "没有输入，请输入！")
+            If Grid1.Cell(i, 2).Text = "" Then
+                MsgBox(Grid1.Cell(i, 1).Text & "没有输入，请输入！")
             End If
-            fieldname = fieldname & flex.Cell(i, 1).Text & ","
+            fieldname = fieldname & Grid1.Cell(i, 1).Text & ","
 
         Next
-        flex = Nothing
         If Not valuesValid Then
             MsgBox("保存失败！")
             Exit Sub
         End If
         fieldname = "(" & delast(fieldname, ",") & ")"
         labtext = " VALUES (" & delast(labtext, ",") & ")"
-        Dim sqlstr As String
-        sqlstr = "INSERT INTO " & actable & fieldname & labtext
-        Dim iRetCode As Integer
-        iRetCode = ClassDB.ExecuteNonQuery(sqlstr)
-        If iRetCode < 0 Then
+        Dim sqlstr As String = "INSERT INTO " & actable & fieldname & labtext
+        If ClassDB.ExecuteNonQuery(sqlstr) < 0 Then
             MsgBox("保存失败！")
-        Else
-            Dim wwa As String
-            wwa = "select * from " & actable
         End If
         ClassDB.disp()
 
@@ -108,44 +98,34 @@ Partial Public Class Form1
     Private Sub editdate(ByVal id As Integer)
         Dim fieldname As String = ""
         Dim labtext As String = ""
-        Dim labType As String = ""
-        Dim flex As FlexCell.Grid
-        flex = Grid1
         Dim valuesValid As Boolean = True
         Dim i As Integer
-        For i = 2 To flex.Rows - 1
+        For i = 2 To Grid1.Rows - 1
             If coltype(i - 1) = "String" Then
-                labtext = labtext & "[" & flex.Cell(i, 1).Text & "]='" & Replace(flex.Cell(i, 2).Text, "'", "''") & "',"
+                labtext = labtext & "[" & Grid1.Cell(i, 1).Text & "]='" & Replace(Grid1.Cell(i, 2).Text, "'", "''") & "',"
             ElseIf coltype(i - 1) = "DateTime" Then
-                If Not IsDateLiteral(flex.Cell(i, 2).Text) Then
+                If Not IsDateLiteral(Grid1.Cell(i, 2).Text) Then
                     valuesValid = False
                 End If
-                labtext = labtext & "[" & flex.Cell(i, 1).Text & "]=#" & flex.Cell(i, 2).Text & "#,"
+                labtext = labtext & "[" & Grid1.Cell(i, 1).Text & "]=#" & Grid1.Cell(i, 2).Text & "#,"
             ElseIf coltype(i - 1) = "Double" Then
-                If Not IsNumberLiteral(flex.Cell(i, 2).Text) Then
+                If Not IsNumberLiteral(Grid1.Cell(i, 2).Text) Then
                     valuesValid = False
                 End If
-                labtext = labtext & "[" & flex.Cell(i, 1).Text & "]=" & flex.Cell(i, 2).Text & ","
+                labtext = labtext & "[" & Grid1.Cell(i, 1).Text & "]=" & Grid1.Cell(i, 2).Text & ","
             End If
-            If flex.Cell(i, 2).Text = "" Then
-                MsgBox(flex.Cell(i, 1).Text & "没有输入，请输入！")
+            If Grid1.Cell(i, 2).Text = "" Then
+                MsgBox(Grid1.Cell(i, 1).Text & "没有输入，请输入！")
             End If
         Next
-        flex = Nothing
         If Not valuesValid Then
             MsgBox("保存失败！")
             Exit Sub
         End If
         labtext = delast(labtext, ",")
-        Dim sqlstr As String
-        sqlstr = "UPDATE " & actable & " SET " & labtext & " where ID=" & id
-        Dim iRetCode As Integer
-        iRetCode = ClassDB.ExecuteNonQuery(sqlstr)
-        If iRetCode < 0 Then
+        Dim sqlstr As String = "UPDATE " & actable & " SET " & labtext & " where ID=" & id
+        If ClassDB.ExecuteNonQuery(sqlstr) < 0 Then
             MsgBox("保存失败！")
-        Else
-            Dim wwa As String
-            wwa = "select * from " & actable
         End If
         ClassDB.disp()
     End Sub
@@ -162,15 +142,9 @@ Partial Public Class Form1
             z = z & Grid1.Cell(rows, i).Text & "/"
         Next i
         If MsgBox(z, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-            Dim sqlstr As String
-            sqlstr = "DELETE FROM " & actable & " where ID=" & id
-            Dim iRetCode As Integer
-            iRetCode = ClassDB.ExecuteNonQuery(sqlstr)
-            If iRetCode < 0 Then
+            Dim sqlstr As String = "DELETE FROM " & actable & " where ID=" & id
+            If ClassDB.ExecuteNonQuery(sqlstr) < 0 Then
                 MsgBox("删除失败！")
-            Else
-                Dim wwa As String
-                wwa = "select * from " & actable
             End If
             ClassDB.disp()
 
@@ -193,7 +167,7 @@ Partial Public Class Form1
     End Function
 #End Region
     Private Sub sxset()
-        Dim sz() As String = New String(5) {">", "<", "=", ">=", "<=", "<>"}
+        Dim sz() As String = {">", "<", "=", ">=", "<=", "<>"}
         Dim i As Integer
         Comgx1.Items.Clear()
         For i = 0 To sz.GetUpperBound(0)
@@ -221,7 +195,6 @@ Partial Public Class Form1
     End Sub
     Private Sub Butsx_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butsx.Click
         Try
-            Dim a As Integer = Comxm1.SelectedIndex + 1
             Dim wss As String = ""
             If Comxm1.Text = "" Or Comgx1.Text = "" Or Comvu1.Text = "" Then
                 MsgBox("筛选条件没有设置完整！")
@@ -230,14 +203,8 @@ Partial Public Class Form1
                 wss = extable.Columns(Comxm1.SelectedIndex).ColumnName
             End If
             Dim sxstring As String = wss & Comgx1.Text & "'" & Replace(Comvu1.Text, "'", "''") & "'"
-            Dim bk As String = ""
-            Dim ybt As String = ""
-            bk = fbt
-            ybt = Module2.ybt
-            Dim sxadd As DataTable
-            sxadd = SxGetExcelToDataTableBySheet(bk, ybt, sxstring)
-            Dim Rownewadd As DataRow
-            Rownewadd = sxadd.NewRow
+            Dim sxadd As DataTable = SxGetExcelToDataTableBySheet(fbt, ybt, sxstring)
+            Dim Rownewadd As DataRow = sxadd.NewRow
             Dim gj As Integer
             For gj = 0 To extable.Columns.Count - 1
                 Rownewadd(gj) = extable.Rows(0).Item(gj)
@@ -263,13 +230,8 @@ Partial Public Class Form1
             Exit Sub
         Else
             Try
-                Dim bk As String = ""
-                Dim ybt As String = ""
-                bk = fbt
-                ybt = Module2.ybt
                 Dim lie As String = extable.Columns(Comtj.SelectedIndex).ColumnName
-                Dim sxadd As DataTable
-                sxadd = TjGetExcelToDataTableBySheet(bk, ybt, lie)
+                Dim sxadd As DataTable = TjGetExcelToDataTableBySheet(fbt, ybt, lie)
                 Grid1.SetDataBinding(sxadd)
             Catch er As System.Exception
             End Try
@@ -340,8 +302,7 @@ Partial Public Class Form1
     End Sub
     Private Sub HelpMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpMenu.Click
         Try
-            Dim zf As String
-            zf = Application.StartupPath()
+            Dim zf As String = Application.StartupPath()
             If zf.Last <> IO.Path.DirectorySeparatorChar Then
                 zf = zf & IO.Path.DirectorySeparatorChar
             End If
@@ -357,20 +318,17 @@ Partial Public Class Form1
 
     End Sub
     Private Sub Label12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim di As DialogResult
-        di = Fd.ShowDialog()
+        Fd.ShowDialog()
 
     End Sub
     Private Sub dbcopy()
 
-        Dim mdbname As String = ""
         Dim mdbnamelast As String = ""
         Dim sqlstrupdata As String = ""
         Dim oCmdupdata As OleDbCommand = Nothing
         Dim oConnupdata As OleDbConnection = Nothing
-        Dim iRetCode As Integer
 
-        mdbname = Application.StartupPath()
+        Dim mdbname As String = Application.StartupPath()
         If mdbname.Last <> "\" Then
             mdbname = mdbname & "\"
         End If
@@ -385,16 +343,15 @@ Partial Public Class Form1
         End If
         Try
             File.Copy(mdbname, mdbnamelast)
-            Dim szConnect As String = ""
-            szConnect = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & mdbnamelast
+            Dim szConnect As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & mdbnamelast
             oConnupdata = New OleDbConnection(szConnect)
             oConnupdata.Open()
             sqlstrupdata = "Drop table setable"
             oCmdupdata = New OleDbCommand(sqlstrupdata, oConnupdata)
-            iRetCode = oCmdupdata.ExecuteNonQuery()
+            oCmdupdata.ExecuteNonQuery()
             sqlstrupdata = "Drop table bmtb"
             oCmdupdata = New OleDbCommand(sqlstrupdata, oConnupdata)
-            iRetCode = oCmdupdata.ExecuteNonQuery()
+            oCmdupdata.ExecuteNonQuery()
             oConnupdata.Close()
             oCmdupdata.Dispose()
         Catch ex As Exception

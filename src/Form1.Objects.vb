@@ -14,27 +14,25 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Sub movebut(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        Dim b1 As New Object
         Dim cpos As Point
         Dim xupos As Point
-        b1 = sender
         ' The resize cursor shows only when the pointer is in the lower-right part of the control
         ' (right 20% and lower 50%). Dragging works only from that area.
-        If e.X > b1.Width * 0.8 And e.Y > b1.Height * 0.5 Then
-            b1.Cursor = Cursors.SizeAll
+        If e.X > sender.Width * 0.8 And e.Y > sender.Height * 0.5 Then
+            sender.Cursor = Cursors.SizeAll
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 ' This moves by the distance from the grab point that downbut stored in lx/ly, so
                 ' the control keeps the same spot under the pointer while it is dragged.
-                b1.Left = b1.Left + (e.X - lx)
-                b1.Top = b1.Top + (e.Y - ly)
+                sender.Left = sender.Left + (e.X - lx)
+                sender.Top = sender.Top + (e.Y - ly)
                 ' The guide lines sit on the ruler strips, so the ruler's width or height is added
                 ' to the control's position.
-                cpos = New Point(b1.Left + picRulerH.Width, 0)
-                xupos = New Point(0, b1.Top + picRulerW.Height)
+                cpos = New Point(sender.Left + picRulerH.Width, 0)
+                xupos = New Point(0, sender.Top + picRulerW.Height)
                 Law.Location = cpos
                 Lah.Location = xupos
-                Texleft.Text = xstommX(b1.Left)
-                Textop.Text = xstommY(b1.Top)
+                Texleft.Text = xstommX(sender.Left)
+                Textop.Text = xstommY(sender.Top)
 
                 If TabControl2.SelectedIndex = 0 Then
                     Rec1.Left = 0
@@ -43,7 +41,7 @@ Partial Public Class Form1
                 End If
             End If
         Else
-            b1.Cursor = Cursors.Default
+            sender.Cursor = Cursors.Default
         End If
     End Sub
     Sub downbut(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
@@ -134,8 +132,7 @@ Partial Public Class Form1
                 End If
 
                 If psz.GetLength(0) > 3 Then
-                    Dim ind As Integer
-                    ind = Val(psz(3))
+                    Dim ind As Integer = Val(psz(3))
                     ' Indexes outside 0..8 fall back to 0, so a bad stored value can't index past
                     ' the alignment drop-down.
                     If ind > 8 Or ind < 0 Then
@@ -148,7 +145,7 @@ Partial Public Class Form1
                 TabControl4.SelectedIndex = 0
                 ' Row 1 of Grid1 holds the column headers, so this shows the header of the bound
                 ' column.
-                Labcolname.Text = Grid1.Cell(1, Val(dxindex(ACrol.Tag))).Text
+                Labcolname.Text = Grid1.Cell(1, dxindex(ACrol.Tag)).Text
 
             ElseIf dxlxs = "A" Then        '固定文本
                 Labdxxx.Text = "固定文本 " & ACrol.Tag
@@ -174,8 +171,7 @@ Partial Public Class Form1
                 End If
 
                 If psz.GetLength(0) > 3 Then
-                    Dim ind As Integer
-                    ind = Val(psz(3))
+                    Dim ind As Integer = Val(psz(3))
                     If ind > 8 Or ind < 0 Then
                         ind = 0
                     End If
@@ -185,18 +181,15 @@ Partial Public Class Form1
 
             ElseIf dxlxs = "E" Then     '条形码
                 Labdxxx.Text = "条形码 " & ACrol.Tag
-
-                Labdxxx.Text = "条形码 " & ACrol.Tag
                 TabControl4.SelectedIndex = 3
                 ' donclik is True only while this block sets the barcode controls.
                 donclik = True
                 addtsm(ACrol.AccessibleDescription)
 
                 If ACrol.Tag <> "" Then
-                    Dim ind As Integer
                     ' Comcol starts with a blank item and Combsetdat does not, so Comcol index n
                     ' matches Combsetdat index n-1.
-                    ind = dxindex(ACrol.Tag) - 1
+                    Dim ind As Integer = dxindex(ACrol.Tag) - 1
 
                     If ind < 0 Then
                         ind = 0
@@ -212,7 +205,7 @@ Partial Public Class Form1
             ElseIf dxlxs = "F" Then  '二维码
                 Labdxxx.Text = "二维码 " & ACrol.Tag
                 TabControl4.SelectedIndex = 4
-                Label20.Text = Grid1.Cell(1, Val(dxindex(ACrol.Tag))).Text
+                Label20.Text = Grid1.Cell(1, dxindex(ACrol.Tag)).Text
             Else
                 Labdxxx.Text = "对象错误！"
             End If
@@ -345,7 +338,7 @@ Partial Public Class Form1
         End Try
     End Sub
     '控件向宽度
-    Private Sub towith(ByVal x As Single)
+    Private Sub towidth(ByVal x As Single)
         Try
 
             Dim tox As Integer = ACrol.Width + mmtoxsX(x)
@@ -421,7 +414,6 @@ Partial Public Class Form1
         Dim colo As New ColorDialog
         colo.AllowFullOpen = True
         colo.ShowDialog()
-        Exit Sub
 
     End Sub
 
@@ -496,23 +488,19 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TButopen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TButopen.Click
-        Dim ferr As String = ""
-        Dim ybname As String = ""
-        ferr = fbt
-        ybname = ybt
         ' Without a workbook path, sheet name and connection string, or if the file is missing,
         ' the Excel setup dialog opens instead of loading.
-        If ferr = "" Or ybname = "" Or strConn = "" Then
+        If fbt = "" Or ybt = "" Or strConn = "" Then
             Formexcel.ShowDialog()
             Exit Sub
         End If
-        If (IO.File.Exists(ferr) = False) Then
+        If (IO.File.Exists(fbt) = False) Then
             Formexcel.ShowDialog()
             Exit Sub
         End If
         Try
 
-            extable = GetExcelToDataTableBySheet(ferr, ybname)
+            extable = GetExcelToDataTableBySheet(fbt, ybt)
             sxtable = extable
             Grid1.SetDataBinding(extable)
 
@@ -538,7 +526,7 @@ Partial Public Class Form1
                 Comyj.Items.Add(Grid1.Cell(1, fro).Text)
                 Combsetdat.Items.Add(Grid1.Cell(1, fro).Text)
             Next
-            Texbt.Text = ferr & " 共[" & extable.Rows.Count & "]行"
+            Texbt.Text = fbt & " 共[" & extable.Rows.Count & "]行"
             ' Default print range: more than 10 grid rows gives rows 2..6, and more than 5 gives
             ' 2..3. Smaller sheets keep the earlier range. Row 2 is the first data row.
             If Grid1.Rows > 10 Then
@@ -570,8 +558,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Butright_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butright.Click
-        Dim nddx As Integer
-        nddx = System.Convert.ToInt32(NDdw.Value)
+        Dim nddx As Integer = System.Convert.ToInt32(NDdw.Value)
         ' The step is limited to 1..5 mm. Any other spinner value falls back to 1.
         If nddx > 5 Or nddx < 1 Then
             nddx = 1
@@ -579,7 +566,7 @@ Partial Public Class Form1
         ' With Raddx checked the arrow buttons resize instead of move. Right widens and left
         ' narrows.
         If Raddx.Checked = True Then
-            towith(nddx)
+            towidth(nddx)
             Exit Sub
         End If
         toleft(nddx)
@@ -587,21 +574,19 @@ Partial Public Class Form1
 
 
     Private Sub Butleft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butleft.Click
-        Dim nddx As Integer
-        nddx = System.Convert.ToInt32(NDdw.Value)
+        Dim nddx As Integer = System.Convert.ToInt32(NDdw.Value)
         If nddx > 5 Or nddx < 1 Then
             nddx = 1
         End If
         If Raddx.Checked = True Then
-            towith(nddx * (-1))
+            towidth(nddx * (-1))
             Exit Sub
         End If
         toleft(nddx * (-1))
     End Sub
 
     Private Sub Buttop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttop.Click
-        Dim nddx As Integer
-        nddx = System.Convert.ToInt32(NDdw.Value)
+        Dim nddx As Integer = System.Convert.ToInt32(NDdw.Value)
         If nddx > 5 Or nddx < 1 Then
             nddx = 1
         End If
@@ -616,8 +601,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Butboot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butboot.Click
-        Dim nddx As Integer
-        nddx = System.Convert.ToInt32(NDdw.Value)
+        Dim nddx As Integer = System.Convert.ToInt32(NDdw.Value)
         If nddx > 5 Or nddx < 1 Then
             nddx = 1
         End If

@@ -21,11 +21,8 @@ Partial Public Class Form1
         If Radhx.Checked = True Then
             PaperW = Val(Texh.Text)
             PaperH = Val(Texw.Text)
-        Else
-
         End If
 
-        Dim i As Integer
         '以像素 化算，
         Dim hh As Long, rate As Long
 
@@ -72,7 +69,6 @@ Partial Public Class Form1
         ' One tick per millimetre, a longer tick every 5 mm, and a label every 10 mm showing
         ' centimetres.
         For ix = 0 To Val(PaperW)
-            i = i + 1
             xxb = ix * hh
             If ix Mod 5 = 0 Then
                 gw.DrawLine(PEN, xxb, xx1, xxb, xx2)
@@ -102,8 +98,6 @@ Partial Public Class Form1
 
 
         For ix = 0 To Val(PaperH)
-            i = i + 1
-
             yyb = ix * rate
             If ix Mod 5 = 0 Then
                 gh.DrawLine(PEN, yy1, yyb, yy2, yyb)
@@ -199,9 +193,7 @@ Partial Public Class Form1
         Try
             Compaper.Items.Clear()
             Dim i As Integer = 0
-            Dim paperset As PageSettings, ps3 As PaperSize
-            ps3 = New PaperSize
-            paperset = New PageSettings
+            Dim ps3 As PaperSize
             ' An exception while reading the printer's paper sizes is shown, and the fields are
             ' not made read-only.
             For Each ps3 In ps.PrinterSettings.PaperSizes
@@ -228,12 +220,11 @@ Partial Public Class Form1
 
         Dim s As Size
 
-        Dim ps3, ps9 As PageSettings, dr As DialogResult
+        Dim ps9 As PageSettings, dr As DialogResult
         Dim cm, sjmm As Single
         cm = 0.254
         sjmm = 2.54
         ps9 = PrintDocument1.DefaultPageSettings.Clone()
-        ps3 = New PageSettings
 
         ' While newpsetpa is False, the current margins are multiplied by sjmm before the dialog
         ' shows them. Mono's dialog shows hundredths of an inch in millimetres itself.
@@ -244,7 +235,6 @@ Partial Public Class Form1
             dsf.Margins.Bottom = dsf.Margins.Bottom * sjmm
             dsf.Margins.Left = dsf.Margins.Left * sjmm
             dsf.Margins.Right = dsf.Margins.Right * sjmm
-            dsf = Nothing
         End If
         PageSetupDialog1.Document = PrintDocument1
         PageSetupDialog1.AllowMargins = True '是否允许自定义边界
@@ -347,8 +337,7 @@ Partial Public Class Form1
         ' hjg and sjg are Int32, so the scaled gaps are rounded to whole numbers.
         hjg = Convert.ToSingle(NUhjg.Value) / cm
         sjg = Convert.ToSingle(NUsjg.Value) / cm
-        Dim clcol As Color
-        clcol = Label17.ForeColor
+        Dim clcol As Color = Label17.ForeColor
         Dim ssr As String = Label17.Text
         Dim ym As Boolean = ymfs
         If ymfs = False Then
@@ -383,8 +372,8 @@ Partial Public Class Form1
                 Exit Sub
             End If
 
-            kzw = CSng(mmtoxsX(Texcaw.Text))
-            kzh = CSng(mmtoxsY(Texcah.Text))
+            kzw = mmtoxsX(Texcaw.Text)
+            kzh = mmtoxsY(Texcah.Text)
 
             Dim s1 As New Size(kzw, kzh)
             Me.Panemb.Size = s1

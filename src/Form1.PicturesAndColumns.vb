@@ -9,7 +9,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub Butp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butp.Click
-        Dim cimage As Object
+        Dim cimage As PictureBox
         Dim ofg As New OpenFileDialog
         ofg.Filter = "图片文件 (*.jpg)|*.jpg|图片文件 (*.bmp)|*.bmp|所有文件 (*.*)|*.*"
         ofg.RestoreDirectory = True
@@ -59,12 +59,8 @@ Partial Public Class Form1
     ''' </summary>
     Public Function whodx(ByVal s As String) As String
         Try
-            Dim a As String
-            a = ""
-
             If s <> "" Then
-                a = s.Substring(0, 1)
-                Return a
+                Return s.Substring(0, 1)
             Else
                 Return "N"
             End If
@@ -81,13 +77,10 @@ Partial Public Class Form1
     ''' <remarks></remarks>
     Public Function dxindex(ByVal s As String) As Integer
         Try
-            Dim a As String
-            a = ""
             If s.Length < 4 Then
                 Return 0
             End If
-            a = s.Substring(1, 3)
-            Return Val(a)
+            Return Val(s.Substring(1, 3))
         Catch ex As Exception
             Return 0
         End Try
@@ -102,8 +95,7 @@ Partial Public Class Form1
     ''' <remarks></remarks>
     Public Function intotag(ByVal s As Integer, ByVal d As String) As String
         Dim a, g As String
-        a = d
-        a = whodx(a)
+        a = whodx(d)
         g = "001"
         If s > -1 And s < 10 Then
             g = "00" & s
@@ -141,12 +133,10 @@ Partial Public Class Form1
     Public Function getphopht() As String
         Dim st, ad As String
         Dim ichar As Char
-        Dim int As Integer
+        Dim col As Integer
         st = Texphdir.Text
-        ad = ""
-        getphopht = ""
 
-        int = Comcol.SelectedIndex
+        col = Comcol.SelectedIndex
         If st = "" Then
             Return "照片文件设置错误！没有设置照片存入的目录。"
         End If
@@ -158,15 +148,11 @@ Partial Public Class Form1
             ad = st
         End If
 
-        If int < 0 Then
+        If col < 0 Then
             Return "照片文件设置错误！没有设置照片文件名对应的列。"
         End If
 
-        getphopht = Grid1.Cell(2, int).Text + Comkzm.Text
-
-
-        getphopht = ad + getphopht
-        Return getphopht
+        Return ad + Grid1.Cell(2, col).Text + Comkzm.Text
     End Function
 
     Private Sub Comkzm_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Comkzm.SelectedIndexChanged
@@ -192,20 +178,16 @@ Partial Public Class Form1
     End Sub
     Private Sub ConMen_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ConMen.ItemClicked
 
-        Dim bs, sg As String
+        Dim bs As String
         Dim inta As Integer
         Dim ctext As String = e.ClickedItem.Text
-        Dim pic As Object
-        Dim pict As Object
-        Dim picta As String, ptg As String
+        Dim pic As PictureBox
+        Dim pict As PictureBox
 
         ' Menu item text has the form "index.name". The column index is the part before the last
         ' dot, and a dot at position 0 or no dot skips everything.
         inta = ctext.LastIndexOf(".")
         bs = ""
-        Dim sd As String
-        sd = ""
-        sg = ""
         Try
             ' r is the data row used to fill the preview. It must be a valid grid row.
             If r > Grid1.Rows - 1 Then
@@ -214,7 +196,6 @@ Partial Public Class Form1
             End If
             If inta > 0 Then
                 bs = ctext.Substring(0, inta)
-                sd = ctext.Substring(inta + 1)
                 If ACrol Is Nothing Then
                     MsgBox("没有选择对象，请选在对象右下角（鼠标为十字时）单击选择。")
                     Exit Sub
@@ -231,7 +212,6 @@ Partial Public Class Form1
                 End If
                 If whodx(ACrol.Tag) = "E" Then
                     ACrol.Tag = intotag(Val(bs), ACrol.Tag)
-                    ptg = ACrol.Tag
                     pict = CType(ACrol, PictureBox)
                     If Val(bs) >= 0 Then
 
@@ -244,7 +224,6 @@ Partial Public Class Form1
                 End If
                 If whodx(ACrol.Tag) = "F" Then
                     ACrol.Tag = intotag(Val(bs), ACrol.Tag)
-                    picta = ACrol.Tag
                     pic = CType(ACrol, PictureBox)
                     If Val(bs) >= 0 Then
 
@@ -260,8 +239,7 @@ Partial Public Class Form1
 
     End Sub
     Private Sub Buyzbm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buyzbm.Click
-        Dim path As String
-        path = Application.StartupPath
+        Dim path As String = Application.StartupPath
         If path.Last <> IO.Path.DirectorySeparatorChar Then
             path = path + IO.Path.DirectorySeparatorChar
         End If
@@ -313,8 +291,7 @@ Partial Public Class Form1
 
     End Sub
     Private Sub Grid1_MouseUp(ByVal Sender As Object, ByVal e As MouseEventArgs) Handles Grid1.MouseUp
-        Dim sl As Single
-        sl = 0
+        Dim sl As Single = 0
 
         ' With "print all" checked, the printed row range is left as it is.
         If Not Cheprall.Checked Then
@@ -328,9 +305,9 @@ Partial Public Class Form1
 
             ' The outer loop runs over columns and the inner over rows, and Cell takes the row
             ' first. Cells are summed through SingleValue.
-            For row As Integer = .FirstCol To .LastCol
-                For column As Integer = .FirstRow To .LastRow
-                    sl = sl + Grid1.Cell(column, row).SingleValue
+            For column As Integer = .FirstCol To .LastCol
+                For row As Integer = .FirstRow To .LastRow
+                    sl = sl + Grid1.Cell(row, column).SingleValue
                 Next
             Next
         End With

@@ -77,7 +77,6 @@ Partial Public Class Form1
                 Grid1.Cell(CInt(rw), Comcol.SelectedIndex).ForeColor = Color.Black
             Next
             Butphotest.Text = "检测照片"
-        Else
         End If
 
     End Sub
@@ -209,9 +208,8 @@ Partial Public Class Form1
                 uc = New TextBox
                 uc.Text = copydx.Text : uc.Font = copydx.Font : uc.ForeColor = copydx.ForeColor : uc.BorderStyle = BorderStyle.FixedSingle : uc.Multiline = True
                 acpmb.Controls.Add(uc)
-                uc.Left = 20 : uc.Top = 20
                 ' The Tag is copied so the pasted control keeps the same type code. Position comes
-                ' from pux/puy, which replace the 20,20 set just before.
+                ' from pux/puy.
                 uc.Left = pux : uc.Top = puy : uc.Size = copydx.Size : uc.Tag = copydx.Tag
                 ' The same mouse and move handlers as the originals, so the pasted control can be
                 ' dragged.
@@ -250,8 +248,7 @@ Partial Public Class Form1
 
 
     Public Function StringAsUtf8Bytes(ByVal strData As String) As Byte()
-        Dim utf8Byte As Byte() = Encoding.UTF8.GetBytes(strData)
-        Return utf8Byte
+        Return Encoding.UTF8.GetBytes(strData)
     End Function
     ''' <summary>
     ''' Reads and rewrites the comma-separated format string kept in a control's
@@ -282,7 +279,6 @@ Partial Public Class Form1
     End Function
 
     Private Sub bkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bkButton.Click
-        Dim gsstr As String
         If ACrol Is Nothing Then
             MsgBox("请先选择一个对象，再设置")
             Exit Sub
@@ -290,12 +286,10 @@ Partial Public Class Form1
         If bkButton.Checked Then
             ' The new flag comes from the button's checked state, not from the value already
             ' stored in field 2.
-            gsstr = getgsstr(ACrol.AccessibleDescription, "F", 2)
-            ACrol.AccessibleDescription = gsstr
+            ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, "F", 2)
             bkButton.Checked = False
         Else
-            gsstr = getgsstr(ACrol.AccessibleDescription, "T", 2)
-            ACrol.AccessibleDescription = gsstr
+            ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, "T", 2)
             bkButton.Checked = True
         End If
 
@@ -319,11 +313,8 @@ Partial Public Class Form1
     Function delspace(ByVal st As String)
         Dim mjstr As String : Dim adc As String
         st = Trim(st)
-        st.Replace(" ", "")
-        st.Replace("　", "")
         Dim xuh As Integer
-        Dim hws As Integer : hws = 1
-        For xuh = hws To Len(st)
+        For xuh = 1 To Len(st)
             adc = Mid(st, xuh, 1)
             If adc = " " Or adc = "　" Then
             Else
@@ -340,8 +331,7 @@ Partial Public Class Form1
             sp = ""
         End If
         Dim xuh As Integer
-        Dim hws As Integer : hws = 1
-        For xuh = hws To Len(st)
+        For xuh = 1 To Len(st)
             adc = Mid(st, xuh, 1)
             If xuh = Len(st) Then
                 mjstr = mjstr + adc
@@ -373,86 +363,68 @@ Partial Public Class Form1
     End Sub
 
     Private Sub dqlt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dqlt.Click
-        Dim st As String
         If ACrol Is Nothing Then MsgBox("请先选择一个对象，再设置") : Exit Sub
-        st = "0"
         ' Each alignment menu item writes its own digit, 0 to 8, into field 3 and copies its image
         ' onto DqButton.
-        ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, st, 3)
+        ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, "0", 3)
         DqButton.Image = dqlt.Image
     End Sub
 
     Private Sub dqct_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dqct.Click
 
-        Dim st As String
         If ACrol Is Nothing Then MsgBox("请先选择一个对象，再设置") : Exit Sub
-        st = "1"
-        ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, st, 3)
+        ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, "1", 3)
         DqButton.Image = dqct.Image
 
 
     End Sub
 
     Private Sub dqrt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dqrt.Click
-        Dim st As String
         If ACrol Is Nothing Then MsgBox("请先选择一个对象，再设置") : Exit Sub
-        st = "2"
-        ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, st, 3)
+        ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, "2", 3)
         DqButton.Image = dqrt.Image
 
 
     End Sub
 
     Private Sub dqlc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dqlc.Click
-        Dim st As String
         If ACrol Is Nothing Then MsgBox("请先选择一个对象，再设置") : Exit Sub
-        st = "3"
-        ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, st, 3)
+        ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, "3", 3)
         DqButton.Image = dqlc.Image
 
     End Sub
 
     Private Sub dqcc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dqcc.Click
-        Dim st As String
         If ACrol Is Nothing Then MsgBox("请先选择一个对象，再设置") : Exit Sub
-        st = "4"
-        ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, st, 3)
+        ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, "4", 3)
         DqButton.Image = dqcc.Image
 
     End Sub
 
     Private Sub dqrc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dqrc.Click
-        Dim st As String
         If ACrol Is Nothing Then MsgBox("请先选择一个对象，再设置") : Exit Sub
-        st = "5"
-        ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, st, 3)
+        ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, "5", 3)
         DqButton.Image = dqrc.Image
 
     End Sub
 
     Private Sub dqlb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dqlb.Click
-        Dim st As String
         If ACrol Is Nothing Then MsgBox("请先选择一个对象，再设置") : Exit Sub
-        st = "6"
-        ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, st, 3)
+        ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, "6", 3)
         DqButton.Image = dqlb.Image
 
     End Sub
 
     Private Sub dqcb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dqcb.Click
-        Dim st As String
         If ACrol Is Nothing Then MsgBox("请先选择一个对象，再设置") : Exit Sub
-        st = "7"
-        ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, st, 3)
+        ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, "7", 3)
         DqButton.Image = dqcb.Image
 
     End Sub
 
     Private Sub dqrb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dqrb.Click
-        Dim st As String
         If ACrol Is Nothing Then MsgBox("请先选择一个对象，再设置") : Exit Sub
-        st = "8"
-        ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, st, 3)
+        ACrol.AccessibleDescription = getgsstr(ACrol.AccessibleDescription, "8", 3)
         DqButton.Image = dqrb.Image
 
     End Sub
@@ -502,15 +474,15 @@ Partial Public Class Form1
     ''' ",F,F,L", whose last field is "L", not the "0" that getgsstr uses as its default.
     ''' </summary>
     Function splitgs(ByVal st As String) As String()
-        Dim ru As String : Dim i As Integer = 0
+        Dim i As Integer = 0
         Try
             For x = 0 To st.Length - 1
                 If st.Substring(x, 1) = "," Then i = i + 1
             Next
-            If i <> 3 Then ru = ",F,F,L" : Return ru.Split(",")
+            If i <> 3 Then Return ",F,F,L".Split(",")
             Return st.Split(",")
         Catch ex As Exception
-            ru = ",F,F,L" : Return ru.Split(",")
+            Return ",F,F,L".Split(",")
         End Try
     End Function
 

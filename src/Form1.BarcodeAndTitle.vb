@@ -21,31 +21,26 @@ Partial Public Class Form1
             If subs.Length > 4 Then drightstr = subs(4)
 
             Dim m As System.IO.MemoryStream = New System.IO.MemoryStream()
-            ' Only index 1 (Png) is passed to MakeImage.
-            Dim MyImageCodecInfo() As ImageFormat = {ImageFormat.Gif, ImageFormat.Png, ImageFormat.Jpeg, ImageFormat.Bmp, ImageFormat.Tiff}
-            Dim time As Integer = 1 '分辨率
-            Dim dquaqity As Integer = 60, destp As String = Application.StartupPath + "\temcode.jpg" '二维码
+            Dim resolution As Integer = 1 '分辨率
+            Dim dquality As Integer = 60
             Try
 
 
                 ' The one form control is reused, so every property must be set on each call or it
                 ' keeps the previous call's value.
-                Dim barcodeCtl As BarcodeControl = Me.BarcodeControl1
-                barcodeCtl.Data = tex
-                barcodeCtl.BarcodeType = GetBarcodeType(dtype)
-                barcodeCtl.ShowCode39StartStop = IIf(dnumvis = 1, True, False)
-                barcodeCtl.StretchText = IIf(dproportional = 1, True, False)
-                barcodeCtl.TextPosition = GetTextPosition(dreadable)
-                barcodeCtl.CopyRight = drightstr
+                BarcodeControl1.Data = tex
+                BarcodeControl1.BarcodeType = GetBarcodeType(dtype)
+                BarcodeControl1.ShowCode39StartStop = dnumvis = 1
+                BarcodeControl1.StretchText = dproportional = 1
+                BarcodeControl1.TextPosition = GetTextPosition(dreadable)
+                BarcodeControl1.CopyRight = drightstr
 
-                barcodeCtl.MakeImage(MyImageCodecInfo(1), time, dquaqity, True, False, Nothing, m)
+                BarcodeControl1.MakeImage(ImageFormat.Png, resolution, dquality, True, False, Nothing, m)
                 m.Position = 0
 
                 ' An image loaded with Image.FromStream needs its stream kept open for as long as
                 ' the image is used, so m is not disposed here.
                 getsm = Image.FromStream(m)
-
-                barcodeCtl = Nothing
 
             Catch ex As Exception
 
@@ -80,7 +75,7 @@ Partial Public Class Form1
                 Return rs
             End If
         Catch ex As Exception
-            Return ("5,0,1,1, ")
+            Return "5,0,1,1, "
         End Try
     End Function
 
@@ -94,17 +89,15 @@ Partial Public Class Form1
 
             If Not donclik Then
 
-                Dim Acrols As Object = CType(ACrol, PictureBox)
-                Dim dxcol As Integer
+                Dim Acrols As PictureBox = CType(ACrol, PictureBox)
+                Dim dxcol As Integer = dxindex(ACrol.Tag)
 
-                dxcol = dxindex(ACrol.Tag)
-
-                If Val(dxcol) >= 0 Then
+                If dxcol >= 0 Then
                     ' Combsetdat is offset by one from the grid column: column 1 selects item 0,
                     ' and column 0 clears the selection.
-                    Combsetdat.SelectedIndex = Val(dxcol) - 1
+                    Combsetdat.SelectedIndex = dxcol - 1
                     Dim old As Image = Acrols.Image
-                    Acrols.Image = (getsm(ACrol.AccessibleDescription, Grid1.Cell(r, Val(dxcol)).Text))
+                    Acrols.Image = getsm(ACrol.AccessibleDescription, Grid1.Cell(r, dxcol).Text)
                     If Not old Is Nothing Then old.Dispose()
                 End If
 
@@ -127,8 +120,8 @@ Partial Public Class Form1
 
         If subs.Length > 1 Then comDataShow.SelectedIndex = Val(subs(1))
 
-        If subs.Length > 2 Then chexh.Checked = IIf(Val(subs(2)) = 1, True, False)
-        If subs.Length > 3 Then chedq.Checked = IIf(Val(subs(3)) = 1, True, False)
+        If subs.Length > 2 Then chexh.Checked = Val(subs(2)) = 1
+        If subs.Length > 3 Then chedq.Checked = Val(subs(3)) = 1
 
         If subs.Length > 4 Then txtTitle.Text = subs(4)
 
@@ -160,8 +153,7 @@ Partial Public Class Form1
     Private Sub addbt()
         comType.Items.Clear()
         For i As Integer = 0 To 32
-            Dim sbt As String = CType(GetBarcodeType(i), BarcodeType).ToString
-            comType.Items.Add(sbt)
+            comType.Items.Add(GetBarcodeType(i).ToString)
         Next
 
     End Sub
@@ -249,11 +241,9 @@ Partial Public Class Form1
     ''' uses column 0. For example, "No." + "A12" + "-X" gives "No.A12-X".
     ''' </summary>
     Public Function getbt(ByVal n As Integer)
-        Dim s As String = ""
         Dim colum As Integer = Combt.SelectedIndex
         If colum < 0 Then colum = 0
-        s = Grid1.Cell(n, colum).Text
-        Return (Textbt.Text + s + Textbt1.Text)
+        Return Textbt.Text + Grid1.Cell(n, colum).Text + Textbt1.Text
     End Function
 
     ''' <summary>
@@ -261,14 +251,11 @@ Partial Public Class Form1
     ''' suffix.
     ''' </summary>
     Public Function getyj(ByVal n As Integer)
-        Dim s As String = ""
         Dim colum As Integer = Comyj.SelectedIndex
 
         If colum < 0 Then colum = 0
 
-        s = Grid1.Cell(n, colum).Text
-
-        Return (Textyj.Text + s + Textyj1.Text)
+        Return Textyj.Text + Grid1.Cell(n, colum).Text + Textyj1.Text
     End Function
 #End Region
 
@@ -405,7 +392,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub comType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comType.SelectedIndexChanged
         If Not donclik Then
-            Dim bstr = settsm()
+            settsm()
             dipimg()
 
         End If
@@ -416,7 +403,7 @@ Partial Public Class Form1
 
         If Not donclik Then
 
-            Dim bstr = settsm()
+            settsm()
 
             dipimg()
 
@@ -432,7 +419,7 @@ Partial Public Class Form1
     Private Sub txtTitle_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTitle.TextChanged
         If Not donclik Then
 
-            Dim bstr = settsm()
+            settsm()
 
             dipimg()
 
@@ -443,7 +430,7 @@ Partial Public Class Form1
     Private Sub chexh_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chexh.CheckedChanged
         If Not donclik Then
 
-            Dim bstr = settsm()
+            settsm()
 
             dipimg()
 
@@ -453,7 +440,7 @@ Partial Public Class Form1
     Private Sub chedq_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chedq.CheckedChanged
         If Not donclik Then
 
-            Dim bstr = settsm()
+            settsm()
 
             dipimg()
 

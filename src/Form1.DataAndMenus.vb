@@ -56,7 +56,7 @@ Partial Public Class Form1
             MsgBox(ex.Message)
         End Try
     End Sub
-    Private Sub savedate()
+    Private Sub savedata()
         Dim fieldname As String = ""
         Dim labtext As String = ""
         Dim valuesValid As Boolean = True
@@ -95,7 +95,7 @@ Partial Public Class Form1
         ClassDB.disp()
 
     End Sub
-    Private Sub editdate(ByVal id As Integer)
+    Private Sub editdata(ByVal id As Integer)
         Dim fieldname As String = ""
         Dim labtext As String = ""
         Dim valuesValid As Boolean = True
@@ -129,7 +129,7 @@ Partial Public Class Form1
         End If
         ClassDB.disp()
     End Sub
-    Private Sub deldate()
+    Private Sub deldata()
         Dim id As Integer = Grid1.Cell(Grid1.ActiveCell.Row, 1).Text
         Dim rows As Integer = Grid1.ActiveCell.Row
         If id < 0 Then
@@ -155,7 +155,7 @@ Partial Public Class Form1
 
     Private Sub Butdel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        deldate()
+        deldata()
     End Sub
     Private Function IsNumberLiteral(ByVal text As String) As Boolean
         Dim value As Double

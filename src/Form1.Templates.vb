@@ -47,7 +47,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' 清除模板对象，只留下面板自己的 ShapeContainer；背景也一并清除。
     ''' </summary>
-    Public Sub mbcelear(ByVal pemb As Panel)
+    Public Sub mbclear(ByVal pemb As Panel)
         For i As Integer = pemb.Controls.Count - 1 To 0 Step -1
             If Not TypeOf pemb.Controls(i) Is ShapeContainer Then pemb.Controls.RemoveAt(i)
         Next
@@ -71,7 +71,7 @@ Partial Public Class Form1
             MsgBox("不是模板文件：" & fn)
             Exit Sub
         End If
-        mbcelear(acpmb)
+        mbclear(acpmb)
         Dim p As XElement = mb.<page>(0), t As XElement = mb.<title>(0)
         ' 纸张设置，与用户操作顺序相同，再点[确定]
         If Val(p.@paper) < Compaper.Items.Count Then Compaper.SelectedIndex = Val(p.@paper)

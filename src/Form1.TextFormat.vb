@@ -101,7 +101,7 @@ Partial Public Class Form1
         ' nothing.
         If acpmb.Controls.Count > 1 Then
             If MsgBox("如未保存，请保存后再新建，是否新建模板？", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                mbcelear(acpmb) : setpaper() : Panelsetpaper.Enabled = True
+                mbclear(acpmb) : setpaper() : Panelsetpaper.Enabled = True
             End If
         End If
 

@@ -299,10 +299,10 @@ Partial Public Class Form1
                 ps.Landscape = Radhx.Checked
             Else
                 If cht < 290 Or cht > 310 Then
-                    ' Custom size in hundredths of an inch, the unit PaperSize uses: 100 * mm /
-                    ' 25.4, so 210 mm gives 826.77, stored as 827. When the height is between 290
-                    ' and 310 mm, ps.PaperSize is left unchanged.
-                    myPaperSize = New PaperSize("自定义", 100 * cwd / 25.4, 100 * cht / 25.4)
+                    ' Custom size in hundredths of an inch, the unit PaperSize uses: mm * mmti, so
+                    ' 210 mm gives 826.77, stored as 827. When the height is between 290 and 310
+                    ' mm, ps.PaperSize is left unchanged.
+                    myPaperSize = New PaperSize("自定义", cwd * mmti, cht * mmti)
                     ps.PaperSize = myPaperSize
                 End If
 

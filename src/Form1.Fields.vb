@@ -21,17 +21,8 @@ Partial Public Class Form1
 	''' of PageSettings and print graphics.
 	''' </summary>
 	Dim mmti As Single = 3.937008	'日本 3.937008 中国 2.952756 
-	''' <summary>
-	''' 8 mm × 3.937008 ≈ 31.50 hundredths of an inch.
-	''' </summary>
 	Dim ybw As Single = 8 * mmti	'设计宽度
-	''' <summary>
-	''' 9 mm ≈ 35.43 hundredths of an inch.
-	''' </summary>
 	Dim ybh As Single = 9 * mmti	'设计的高度
-	''' <summary>
-	''' 2 mm ≈ 7.87 hundredths of an inch.
-	''' </summary>
 	Dim ybjg As Single = 2 * mmti	'设计的间隔
 	Dim acpmb As New Panel	   '保存安创时用到的母版
 	Dim bmpatst As String = ""			   '背景图位置

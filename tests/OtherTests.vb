@@ -1,7 +1,5 @@
 Imports System.Reflection
-
 Public Class OtherTests
-    Const BF As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
 
     <Fact>
     Public Sub ChosenWorkbookIsOpenedDirectlyAfterARestart()
@@ -9,10 +7,10 @@ Public Class OtherTests
             Dim fx As New WindowsApplication1.Formexcel()
             fx.Show()
             Dim t = fx.GetType
-            t.GetProperty("Texfile", BF).GetValue(fx).Text = Harness.Workbook()
-            t.GetMethod("addsheet", BF).Invoke(fx, Nothing)
-            Assert.Equal("人员", t.GetProperty("Comsheet", BF).GetValue(fx).Text)
-            t.GetProperty("Butok", BF).GetValue(fx).PerformClick()
+            t.GetProperty("Texfile", Harness.BF).GetValue(fx).Text = Harness.Workbook()
+            t.GetMethod("addsheet", Harness.BF).Invoke(fx, Nothing)
+            Assert.Equal("人员", t.GetProperty("Comsheet", Harness.BF).GetValue(fx).Text)
+            t.GetProperty("Butok", Harness.BF).GetValue(fx).PerformClick()
             Assert.Equal(Harness.Workbook(), Harness.Module2("fbt"))
             fx.Dispose()
         End Using
@@ -44,11 +42,11 @@ Public Class OtherTests
     Public Sub PostcodeBoxesShowTheNewCode()
         Using f As New WindowsApplication1.Form2()
             f.Show()
-            Dim box As WindowsApplication1.yzbm = f.GetType.GetProperty("Yzbm1", BF).GetValue(f)
+            Dim box As WindowsApplication1.yzbm = f.GetType.GetProperty("Yzbm1", Harness.BF).GetValue(f)
             Dim before = Drawn(box)
             Dim redrawn = False
             AddHandler box.Invalidated, Sub() redrawn = True
-            f.GetType.GetProperty("Button1", BF).GetValue(f).PerformClick()
+            f.GetType.GetProperty("Button1", Harness.BF).GetValue(f).PerformClick()
             Assert.Equal("123e56", box.bm)
             Assert.True(redrawn)
             Using fresh As New WindowsApplication1.yzbm With {.AutoSize = True, .Font = box.Font, .ForeColor = box.ForeColor, .bm = "123e56"}
@@ -70,8 +68,8 @@ Public Class OtherTests
     Public Sub RegistrationRefusesACode()
         Using h As New Harness(), z As New WindowsApplication1.ZhuceForm1()
             z.Show()
-            z.GetType.GetProperty("TextBox2", BF).GetValue(z).Text = "1234-5678-9ABC"
-            z.GetType.GetProperty("Button1", BF).GetValue(z).PerformClick()
+            z.GetType.GetProperty("TextBox2", Harness.BF).GetValue(z).Text = "1234-5678-9ABC"
+            z.GetType.GetProperty("Button1", Harness.BF).GetValue(z).PerformClick()
             Assert.Contains("注册码错误！", h.Shown)
             Assert.True(z.Visible)
         End Using
